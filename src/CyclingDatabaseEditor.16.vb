@@ -1,0 +1,57 @@
+Imports System.ComponentModel
+Imports System.Data.OleDb
+
+Partial Public Class CyclingDatabaseEditor
+    Inherits System.Windows.Forms.Form
+
+    Private bNeedToSaveStaffModif As Boolean
+    Private szTradMythique As String
+    Private StaffDataGrid As DataGridStaff
+
+#Region " Windows Form Designer generated code "
+
+#End Region
+
+    Private Sub CbRoleStaff_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbRole.SelectedIndexChanged
+
+        Dim i As Integer
+        i = 4
+        StaffDataGrid.ModifyDataWithPanel(i, cbRole.Text)
+        bNeedToSaveStaffModif = True
+
+    End Sub
+
+    Private Sub CbFameStaff_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbFame.SelectedIndexChanged
+
+        Dim i As Integer
+        i = 5
+        StaffDataGrid.ModifyDataWithPanel(i, cbFame.Text)
+        bNeedToSaveStaffModif = True
+
+    End Sub
+
+    Private Sub NumericCapability_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericCapability.TextChanged
+
+        Dim i As Integer
+        i = 6
+        ' TextChanged fires on each text edit, so typing a number can write the row several times.
+        StaffDataGrid.ModifyDataWithPanel(i, NumericCapability.Text)
+        bNeedToSaveStaffModif = True
+
+    End Sub
+
+    Private Sub cbSpecialite_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSpecialite.TextChanged
+        ' A specialty is written only when the fame text matches szTradMythique; for any other
+        ' fame the edit is ignored and the data is not marked unsaved.
+        If (cbFame.Text = szTradMythique) Then
+            If (cbSpecialite.Text <> "") Then
+                ' SelectedIndex is zero-based, so the first specialty is stored as "1", leaving 0
+                ' free to mean an empty entry.
+                StaffDataGrid.ModifySpecialiteWithPanel(CStr(cbSpecialite.SelectedIndex + 1))
+            Else
+                StaffDataGrid.ModifySpecialiteWithPanel(CStr(0))
+            End If
+            bNeedToSaveStaffModif = True
+        End If
+    End Sub
+End Class

@@ -1,0 +1,69 @@
+Partial Public Class CyclingDatabaseEditor
+    Inherits System.Windows.Forms.Form
+
+#Region " Dï¿½claration des variables"
+
+    ''' <summary>
+    ''' Every field here is WithEvents, so assigning a different control to one moves its
+    ''' Handles-clause handlers onto the new control, and setting it to Nothing detaches them.
+    ''' </summary>
+    Friend WithEvents GroupBox As System.Windows.Forms.GroupBox
+    Friend WithEvents cbChampsSponsor As System.Windows.Forms.ComboBox
+    Friend WithEvents cbFiltreSponsor As System.Windows.Forms.CheckBox
+    Friend WithEvents pFiltreTeam As System.Windows.Forms.Panel
+    Friend WithEvents tbValeurTeam As System.Windows.Forms.TextBox
+    Friend WithEvents cbChampsTeam As System.Windows.Forms.ComboBox
+    Friend WithEvents cbFiltreTeam As System.Windows.Forms.CheckBox
+    Friend WithEvents cbComparateur As System.Windows.Forms.ComboBox
+    Friend WithEvents NumericCarac As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Staff As System.Windows.Forms.TabPage
+    ''' <summary>
+    ''' These are the older DataGrid control, not DataGridView, so row access goes through its own
+    ''' members such as CurrentRowIndex.
+    ''' </summary>
+    Friend WithEvents dgStaff As System.Windows.Forms.DataGrid
+    Friend WithEvents gbFiltreSponsor As System.Windows.Forms.GroupBox
+    Friend WithEvents gbFiltreTeam As System.Windows.Forms.GroupBox
+    Friend WithEvents gbFiltreCyclist As System.Windows.Forms.GroupBox
+    Friend WithEvents gbFiltreStaff As System.Windows.Forms.GroupBox
+    Friend WithEvents tbValeurStaff As System.Windows.Forms.TextBox
+    Friend WithEvents cbChampsStaff As System.Windows.Forms.ComboBox
+    Friend WithEvents cbFiltreStaff As System.Windows.Forms.CheckBox
+    Friend WithEvents pFiltreStaff As System.Windows.Forms.Panel
+    Friend WithEvents gbStaff As System.Windows.Forms.GroupBox
+    Friend WithEvents TbLastNameStaff As System.Windows.Forms.TextBox
+    Friend WithEvents TbFirstNameStaff As System.Windows.Forms.TextBox
+    Friend WithEvents LbTradFirstNameStaff As System.Windows.Forms.Label
+    Friend WithEvents CbCountryStaff As System.Windows.Forms.ComboBox
+    Friend WithEvents LbTradCountryStaff As System.Windows.Forms.Label
+    Friend WithEvents cbRole As System.Windows.Forms.ComboBox
+    Friend WithEvents lbTradRole As System.Windows.Forms.Label
+    Friend WithEvents cbFame As System.Windows.Forms.ComboBox
+    Friend WithEvents lbTradFame As System.Windows.Forms.Label
+    ''' <summary>
+    ''' NumericUpDown.Value is a Decimal clamped to Minimum and Maximum, and assigning a value
+    ''' outside that range throws ArgumentOutOfRangeException rather than clamping.
+    ''' </summary>
+    Friend WithEvents NumericCapability As System.Windows.Forms.NumericUpDown
+    Friend WithEvents lbTradCapability As System.Windows.Forms.Label
+    Friend WithEvents gbTeam As System.Windows.Forms.GroupBox
+    Friend WithEvents gbSponsor As System.Windows.Forms.GroupBox
+    Friend WithEvents pStaff As System.Windows.Forms.Panel
+    Friend WithEvents lbSpecialite As System.Windows.Forms.Label
+    Friend WithEvents Team As System.Windows.Forms.TabPage
+    Friend WithEvents Sponsor As System.Windows.Forms.TabPage
+    Friend WithEvents dgTeam As System.Windows.Forms.DataGrid
+    Friend WithEvents dgSponsor As System.Windows.Forms.DataGrid
+    Friend WithEvents cbSpecialite As System.Windows.Forms.ComboBox
+    ''' <summary>
+    ''' The birth date is split across three independent combo boxes, so no single control enforces
+    ''' a valid calendar date.
+    ''' </summary>
+    Friend WithEvents cbBirthDay As System.Windows.Forms.ComboBox
+    Friend WithEvents cbBirthMonth As System.Windows.Forms.ComboBox
+    Friend WithEvents cbBirthYear As System.Windows.Forms.ComboBox
+    Friend WithEvents lTradFormat As System.Windows.Forms.Label
+
+#End Region
+
+End Class
