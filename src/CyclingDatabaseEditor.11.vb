@@ -3,7 +3,7 @@ Imports System.IO
 Partial Public Class CyclingDatabaseEditor
     Inherits System.Windows.Forms.Form
 
-    Private Sub CyclingDatabaseEditor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub CyclingDatabaseEditor_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ' The path keeps a trailing backslash and is the base for locating the exporter in
         ' standalone mode.
         szExePath = Environment.CurrentDirectory + "\"
@@ -374,7 +374,7 @@ Partial Public Class CyclingDatabaseEditor
     End Sub
 
 
-    Private Sub EditExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub EditExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bEditExcel.Click
         If (lbDBList.SelectedIndex <> -1) Then
             If CType(VerifDatabase(CStr(lbDBList.SelectedItem), True, False), Boolean) Then
                 'CSV Directory Creation
@@ -549,7 +549,7 @@ Partial Public Class CyclingDatabaseEditor
     End Sub
 
 
-    Private Sub Rename_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Rename_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bRename.Click
         If (lbDBList.SelectedIndex <> -1) Then
             If CType(VerifDatabase(CStr(lbDBList.SelectedItem), False, False), Boolean) Then
                 Dim sztmp1 As String

@@ -19,7 +19,82 @@ Partial Public Class CyclingDatabaseEditor
     Dim MSG_INVALIDDB As String
     Dim MSG_NOEXPORT As String
     Dim MSG_NOCDB As String
+    Dim MSG_ASKRENAME As String
+    Dim MSG_FILEEXISTS As String
+    Dim MSG_OPENOFFICE1 As String
+    Dim MSG_OPENOFFICE2 As String
+    Dim MSG_CRITICALOPERATION As String
     Private toolTip As System.Windows.Forms.ToolTip
+    '<Grilles>
+    Private CyclistDataGrid As DataGridCyclist
+    Private TeamDataGrid As DataGridTeam
+    Private SponsorDataGrid As DataGridSponsor
+    Private RaceDataGrid As DataGridRace
+    Private bNeedToSaveCyclistModif As Boolean
+    Private bNeedToSaveTeamModif As Boolean
+    Private bNeedToSaveSponsorModif As Boolean
+    Private szCopyPaste As String = ""
+    '<Mise en page>
+    Private bCaracPanelVisible As Boolean
+    Private bCommandePanelVisible As Boolean
+    Private iHorizontalOffset As Integer = 8
+    Private iVerticalOffset As Integer = 5
+    Private iHeadingBorderHeight As Integer = 25
+    Private dDecX As Double
+    Private dDecY As Double
+    '<Textes>
+    Private szFilter As String
+    Private szTradSelect As String
+    Private szTradYes As String
+    Private szTradNo As String
+    Private szShowCommandes As String
+    Private szHideCommandes As String
+    Private szShowBottomPanel As String
+    Private szHideBottomPanel As String
+    Private szCyclistColumnName As String = ""
+    Private szTeamColumnName As String = ""
+    Private szSponsorColumnName As String = ""
+    Private szStaffColumnName As String = ""
+    Private szRaceColumnName As String = ""
+    Private szTemperatures As String = ""
+    Private szWeather As String = ""
+    Private szCyclistColumnWidth As String = ""
+    Private szTeamColumnWidth As String = ""
+    Private szSponsorColumnWidth As String = ""
+    Private szStaffColumnWidth As String = ""
+    Private szRaceColumnWidth As String = ""
+    Private szListIndustry As String = ""
+    Private szListBudget As String = ""
+    Private szListRole As String = ""
+    Private szListFame As String = ""
+    Private szListSpeciality As String = ""
+    '<Listes>
+    Private szaListTeamName() As String = New String() {}
+    Private szaListTeamKey() As String = New String() {}
+    Private szaListCountryName() As String = New String() {}
+    Private szaListCountryKey() As String = New String() {}
+    Private szaListIndustryName() As String = New String() {}
+    Private szaListIndustryKey() As String = New String() {}
+    Private szaListBudgetName() As String = New String() {}
+    Private szaListBudgetKey() As String = New String() {}
+    Private szaListRoleName() As String = New String() {}
+    Private szaListRoleKey() As String = New String() {}
+    Private szaListFameName() As String = New String() {}
+    Private szaListFameKey() As String = New String() {}
+    Private szaListSpecialityName() As String = New String() {}
+    Private szaListSpecialityKey() As String = New String() {}
+    Private szaListChampsCyclist() As String = New String() {}
+    Private szaListChampsTeam() As String = New String() {}
+    Private szaListChampsSponsor() As String = New String() {}
+    Private szaListChampsStaff() As String = New String() {}
+    Private szaListDay() As String = New String() {}
+    Private szaListMonth() As String = New String() {}
+    Private szaListYear() As String = New String() {}
+    ' Comparateurs de FiltreTableCarac : 0 au plus, 1 egal, 2 au moins
+    Private szaListComparateur() As String = New String() {"<=", "=", ">="}
+    ' Divisions des equipes, affichees sous leur numero
+    Private szaListDivisionName() As String = New String() {"1", "2", "3"}
+    Private szaListDivisionKey() As String = New String() {"1", "2", "3"}
 #End Region
 
     Friend WithEvents TabControl As System.Windows.Forms.TabControl
@@ -31,7 +106,7 @@ Partial Public Class CyclingDatabaseEditor
 #Region " DBList Explorer "
 #Region " DBList Boutons "
     'Boutons
-    Private Sub Suppr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Suppr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bSuppr.Click
         If lbDBList.SelectedIndex <> -1 Then
             If VerifDatabase(lbDBList.SelectedItem, False, False) Then
                 If MsgBox(MSG_ASKDELETE + " " + lbDBList.SelectedItem + " ?", MsgBoxStyle.OKCancel) = MsgBoxResult.Ok Then
@@ -98,7 +173,7 @@ Partial Public Class CyclingDatabaseEditor
         Environment.CurrentDirectory = ActualDir
     End Sub
     'Refresh
-    Private Sub Refresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Refresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bRefresh.Click
         Call RefreshDBListe()
     End Sub
 
@@ -160,7 +235,7 @@ Partial Public Class CyclingDatabaseEditor
     End Sub
 #End Region
 
-    Private Sub DBList_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub DBList_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lbDBList.DragEnter
         'e is the variable which contains the information regarding Drop
         If (e.Data.GetDataPresent(DataFormats.FileDrop)) Then
             'when Drop is of type File then allow the drop
@@ -171,7 +246,7 @@ Partial Public Class CyclingDatabaseEditor
         End If
     End Sub
 
-    Private Sub DBList_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub DBList_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lbDBList.DragDrop
         'e is the variable which contains the information regarding Drop and data contains
         'the set of files dropped on listbox
         Dim dataa() As String = e.Data.GetData(DataFormats.FileDrop)
@@ -270,7 +345,7 @@ Partial Public Class CyclingDatabaseEditor
     End Sub
 #End Region
 
-    Private Sub DBList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub DBList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbDBList.SelectedIndexChanged
         ' A tooltip with the full path is set only for entries outside the current folder, where
         ' the name alone does not show the location.
         If szaListDir(lbDBList.SelectedIndex) <> Environment.CurrentDirectory Then
@@ -456,7 +531,7 @@ Partial Public Class CyclingDatabaseEditor
         Loop
     End Sub
 
-    Private Sub Language_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub Language_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbLanguage.SelectedIndexChanged
         'Change la language actuel
         szLangue = cbLanguage.Text
 

@@ -34,7 +34,7 @@ Partial Public Class CyclingDatabaseEditor
             szApplName = szApplName & " - V. 0.9.0.1"
             Try
                 ' Falls back to the name alone when iCurDb is not a valid index into szaListDB.
-                Me.Text = szApplName & " - " & szaListDB.Item(iCurDb)
+                Me.Text = szApplName & " - " & szaListDB(iCurDb)
             Catch myException As System.Exception
                 Me.Text = szApplName
             End Try
@@ -363,7 +363,7 @@ Partial Public Class CyclingDatabaseEditor
 #End Region
 
 #Region "Form Panel Moving"
-    Private Sub CyclingDatabaseEditor_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub CyclingDatabaseEditor_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseMove
         ' Both the event's button and the current Control.MouseButtons must be the left button
         ' alone.
         If e.Button = MouseButtons.Left Then
@@ -373,7 +373,7 @@ Partial Public Class CyclingDatabaseEditor
         End If
     End Sub
 
-    Private Sub CyclingDatabaseEditor_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub CyclingDatabaseEditor_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyBase.MouseDown
         ' Offset between cursor and form corner at press time, so the grabbed point stays under
         ' the cursor while dragging.
         dDecX = MousePosition.X - DesktopLocation.X
@@ -444,7 +444,7 @@ Partial Public Class CyclingDatabaseEditor
 #End Region
 
 #Region "Form Closing"
-    Private Sub CyclingDatabaseEditor_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs)
+    Private Sub CyclingDatabaseEditor_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles MyBase.Closing
         ' These paths are relative to the current working directory, not szExePath. SetConfig runs
         ' only if this cleanup returns without an exception.
         DeleteCdbXlsDirectory(".\")

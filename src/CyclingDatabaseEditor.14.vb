@@ -71,7 +71,7 @@ Partial Public Class CyclingDatabaseEditor
             End If
         End If
     End Sub
-    Private Sub TabControl_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TabControl_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabControl.Click
         ' Everything is hidden first, so only the selected tab's panels end up visible.
         bShowHideCarac.Show()
         pCyclist.Hide()
@@ -123,7 +123,7 @@ Partial Public Class CyclingDatabaseEditor
     ''' <summary>
     ''' Met le panneau d'information coureur à jour avec les données du coureurs 
     ''' </summary>
-    Private Sub GridCyclist_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub GridCyclist_CurrentCellChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgCyclist.CurrentCellChanged
         'Vérifie que la position de la cellule courrante est sous le contrôle de la classe 
         If dgCyclist.CurrentRowIndex < CyclistDataGrid.iNumRowBinded Then
             'Recupere la ligne courrante et la répartie dans la panel de la fenetre 
@@ -282,7 +282,7 @@ Partial Public Class CyclingDatabaseEditor
     '''  ou masque le panel de copie
     ''' </summary>
 
-    Private Sub CopyPasteForCyclist(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub CopyPasteForCyclist(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgCyclist.MouseDown
         CopyPaste(e)
     End Sub
     Private Sub CopyPasteForTeam(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgTeam.MouseDown
@@ -349,7 +349,7 @@ Partial Public Class CyclingDatabaseEditor
 #End Region
 #Region "MISE A JOUR DES ZONES DE TEXT"
 
-    Private Sub TbLastName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TbLastName_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TbLastName.TextChanged
         Dim iPos As Integer = 1
         ' Each handler's iPos must match the field index read by SetDataCyclistPanel for the same
         ' control. Changing one without the other writes the value into the wrong column.
@@ -363,13 +363,13 @@ Partial Public Class CyclingDatabaseEditor
         bNeedToSaveCyclistModif = True
     End Sub
 
-    Private Sub CbTeam_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CbTeam_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CbTeam.SelectedIndexChanged
         Dim iPos As Integer = 4
         CyclistDataGrid.ModifyDataWithPanel(iPos, CbTeam.Text)
         bNeedToSaveCyclistModif = True
     End Sub
 
-    Private Sub CbCountry_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub CbCountry_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CbCountry.SelectedIndexChanged
         Dim iPos As Integer = 3
         CyclistDataGrid.ModifyDataWithPanel(iPos, CbCountry.Text)
         bNeedToSaveCyclistModif = True
@@ -391,77 +391,77 @@ Partial Public Class CyclingDatabaseEditor
         bNeedToSaveCyclistModif = True
 
     End Sub
-    Private Sub TbAgeDecline_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub TbAgeDecline_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles TbAgeDecline.TextChanged
         Dim iPos As Integer = 9
         CyclistDataGrid.ModifyDataWithPanel(iPos, TbAgeDecline.Text)
         bNeedToSaveCyclistModif = True
     End Sub
 
-    Private Sub NumericSize_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NumericSize_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericSize.TextChanged
         Dim iPos As Integer = 10
         CyclistDataGrid.ModifyDataWithPanel(iPos, NumericSize.Text)
         bNeedToSaveCyclistModif = True
     End Sub
 
-    Private Sub NumericPlaine_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NumericPlaine_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericPlaine.TextChanged
         Dim iPos As Integer = 11
         CyclistDataGrid.ModifyDataWithPanel(iPos, NumericPlaine.Text)
         bNeedToSaveCyclistModif = True
     End Sub
 
-    Private Sub NumericMontagne_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NumericMontagne_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericMontagne.TextChanged
         Dim iPos As Integer = 12
         CyclistDataGrid.ModifyDataWithPanel(iPos, NumericMontagne.Text)
         bNeedToSaveCyclistModif = True
     End Sub
 
-    Private Sub NumericValon_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NumericValon_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericValon.TextChanged
         Dim iPos As Integer = 13
         CyclistDataGrid.ModifyDataWithPanel(iPos, NumericValon.Text)
         bNeedToSaveCyclistModif = True
     End Sub
 
-    Private Sub NumericPave_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NumericPave_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericPave.TextChanged
         Dim iPos As Integer = 14
         CyclistDataGrid.ModifyDataWithPanel(iPos, NumericPave.Text)
         bNeedToSaveCyclistModif = True
     End Sub
 
-    Private Sub NumericCLM_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NumericCLM_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericCLM.TextChanged
         Dim iPos As Integer = 15
         CyclistDataGrid.ModifyDataWithPanel(iPos, NumericCLM.Text)
         bNeedToSaveCyclistModif = True
     End Sub
 
-    Private Sub NumericSprint_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NumericSprint_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericSprint.TextChanged
         Dim iPos As Integer = 16
         CyclistDataGrid.ModifyDataWithPanel(iPos, NumericSprint.Text)
         bNeedToSaveCyclistModif = True
     End Sub
 
-    Private Sub NumericAcceler_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NumericAcceler_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericAcceler.TextChanged
         Dim iPos As Integer = 17
         CyclistDataGrid.ModifyDataWithPanel(iPos, NumericAcceler.Text)
         bNeedToSaveCyclistModif = True
     End Sub
-    Private Sub NumericEndur_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NumericEndur_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericEndur.TextChanged
         Dim iPos As Integer = 18
         CyclistDataGrid.ModifyDataWithPanel(iPos, NumericEndur.Text)
         bNeedToSaveCyclistModif = True
     End Sub
 
-    Private Sub NumericResist_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NumericResist_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericResist.TextChanged
         Dim iPos As Integer = 19
         CyclistDataGrid.ModifyDataWithPanel(iPos, NumericResist.Text)
         bNeedToSaveCyclistModif = True
     End Sub
-    Private Sub NumericRecup_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NumericRecup_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericRecup.TextChanged
         Dim iPos As Integer = 20
         CyclistDataGrid.ModifyDataWithPanel(iPos, NumericRecup.Text)
         bNeedToSaveCyclistModif = True
     End Sub
 
-    Private Sub NumericBaroud_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NumericBaroud_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericBaroud.TextChanged
         Dim iPos As Integer = 21
         CyclistDataGrid.ModifyDataWithPanel(iPos, NumericBaroud.Text)
         bNeedToSaveCyclistModif = True
@@ -473,7 +473,7 @@ Partial Public Class CyclingDatabaseEditor
         bNeedToSaveCyclistModif = True
     End Sub
 
-    Private Sub NumericPot_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub NumericPot_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericPot.TextChanged
         Dim iPos As Integer = 23
         ' The text is sent instead of Value, as in the other numeric handlers.
         CyclistDataGrid.ModifyDataWithPanel(iPos, NumericPot.Text)

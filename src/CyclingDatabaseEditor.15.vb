@@ -844,7 +844,7 @@ Partial Public Class CyclingDatabaseEditor
     End Sub
 
 
-    Private Sub Cyclist_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Cyclist_MouseDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgCyclist.MouseDown
         bNeedToSaveCyclistModif = True
     End Sub
 

@@ -10,6 +10,38 @@ Partial Public Class CyclingDatabaseEditor
 
 #Region " Windows Form Designer generated code "
 
+    Public Sub New()
+        MyBase.New()
+
+        ' The grids exist before InitializeComponent, whose text settings already fire the
+        ' panel handlers that write through them.
+        CyclistDataGrid = New DataGridCyclist
+        TeamDataGrid = New DataGridTeam
+        SponsorDataGrid = New DataGridSponsor
+        RaceDataGrid = New DataGridRace
+        StaffDataGrid = New DataGridStaff
+
+        InitializeComponent()
+
+        toolTip = New System.Windows.Forms.ToolTip(components)
+        szaListDB = New String() {}
+        szaListDir = New String() {}
+        szaListlanguage = New String() {}
+        ' Released layout: exporter, language files and config.cde in the current folder.
+        bStandAlone = True
+        bCaracPanelVisible = True
+        bCommandePanelVisible = True
+    End Sub
+
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If Not (components Is Nothing) Then
+                components.Dispose()
+            End If
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
 #End Region
 
     Private Sub CbRoleStaff_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbRole.SelectedIndexChanged

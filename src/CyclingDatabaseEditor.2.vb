@@ -64,6 +64,36 @@ Partial Public Class CyclingDatabaseEditor
     Friend WithEvents cbBirthYear As System.Windows.Forms.ComboBox
     Friend WithEvents lTradFormat As System.Windows.Forms.Label
 
+    Friend WithEvents LbTradYear As System.Windows.Forms.Label
+    Friend WithEvents LbTragAgeDecline As System.Windows.Forms.Label
+    Friend WithEvents LbTradTeam As System.Windows.Forms.Label
+    Friend WithEvents LbTradFirstName As System.Windows.Forms.Label
+    Friend WithEvents LbTradBirthDay As System.Windows.Forms.Label
+    Friend WithEvents LdTradCm As System.Windows.Forms.Label
+    Friend WithEvents LbTrabSize As System.Windows.Forms.Label
+    Friend WithEvents LbTradCountry As System.Windows.Forms.Label
+    Friend WithEvents LbTradRecup As System.Windows.Forms.Label
+    Friend WithEvents LbTradResis As System.Windows.Forms.Label
+    Friend WithEvents LbTradEndur As System.Windows.Forms.Label
+    Friend WithEvents LbTradAcceler As System.Windows.Forms.Label
+    Friend WithEvents LbTradPave As System.Windows.Forms.Label
+    Friend WithEvents LdTradMontagne As System.Windows.Forms.Label
+    Friend WithEvents LbTradPlaine As System.Windows.Forms.Label
+    Friend WithEvents LbTradSprint As System.Windows.Forms.Label
+    Friend WithEvents LbTradCLM As System.Windows.Forms.Label
+    Friend WithEvents LdTradValon As System.Windows.Forms.Label
+    Friend WithEvents LbTradBaroud As System.Windows.Forms.Label
+    Friend WithEvents LbTradDescend As System.Windows.Forms.Label
+    Friend WithEvents LbTradPot As System.Windows.Forms.Label
+    Friend WithEvents PictureBox As System.Windows.Forms.PictureBox
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents SaveFileDialog As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents bEditExcel As System.Windows.Forms.Button
+    Friend WithEvents bSuppr As System.Windows.Forms.Button
+    Friend WithEvents bRename As System.Windows.Forms.Button
+    Friend WithEvents bRefresh As System.Windows.Forms.Button
+    Private components As System.ComponentModel.IContainer
+
 #End Region
 
 End Class

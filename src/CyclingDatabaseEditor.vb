@@ -83,6 +83,27 @@ Partial Public Class CyclingDatabaseEditor
     Friend WithEvents pFiltreSponsor As System.Windows.Forms.Panel
     Friend WithEvents tbValeurSponsor As System.Windows.Forms.TextBox
 
+    Friend WithEvents dgCyclist As System.Windows.Forms.DataGrid
+    Friend WithEvents GbTradCyclist As System.Windows.Forms.GroupBox
+    Friend WithEvents GbTradCarac As System.Windows.Forms.GroupBox
+    Friend WithEvents TbLastName As System.Windows.Forms.TextBox
+    Friend WithEvents TbAgeDecline As System.Windows.Forms.TextBox
+    Friend WithEvents CbTeam As System.Windows.Forms.ComboBox
+    Friend WithEvents CbCountry As System.Windows.Forms.ComboBox
+    Friend WithEvents NumericSize As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericPlaine As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericMontagne As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericValon As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericPave As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericCLM As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericSprint As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericAcceler As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericEndur As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericResist As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericRecup As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericBaroud As System.Windows.Forms.NumericUpDown
+    Friend WithEvents NumericPot As System.Windows.Forms.NumericUpDown
+
 #End Region
 
 End Class

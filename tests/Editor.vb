@@ -1,0 +1,73 @@
+Imports System.Linq
+Imports System.Reflection
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Test helper: starts the real editor form in a new folder, the way the README starts it there,
+''' and answers the modal dialogs that the editor opens while a test acts on it.
+''' </summary>
+Friend NotInheritable Class Editor
+    Implements IDisposable
+
+    Public ReadOnly Dir As String
+    Public ReadOnly Form As Global.CyclingDatabaseEditor.CyclingDatabaseEditor
+    ''' <summary>Texts of the message boxes answered so far.</summary>
+    Public ReadOnly Messages As New List(Of String)
+    ''' <summary>Full paths given, in order, to the file dialogs that open.</summary>
+    Public ReadOnly Files As New Queue(Of String)
+    ''' <summary>Answers, in order, to the InputBox prompts that open.</summary>
+    Public ReadOnly Inputs As New Queue(Of String)
+    ''' <summary>How the next message boxes are answered.</summary>
+    Public Answer As DialogResult = DialogResult.OK
+    Private ReadOnly oldDir As String = Environment.CurrentDirectory
+    Private WithEvents answerer As New Timer With {.Interval = 50}
+
+    Public Sub New(ParamArray files As String())
+        Dir = Path.Combine(Path.GetTempPath(), "cde-" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Dir)
+        For Each name In files
+            File.WriteAllText(Path.Combine(Dir, name), "")
+        Next
+        Environment.CurrentDirectory = Dir
+        answerer.Start()
+        Form = New Global.CyclingDatabaseEditor.CyclingDatabaseEditor()
+        Form.Show()
+        Application.DoEvents()
+    End Sub
+
+    Public Function PathOf(name As String) As String
+        Return Path.Combine(Dir, name)
+    End Function
+
+    ''' <summary>Reads a private field of the form, such as the texts loaded from the language file.</summary>
+    Public Function Field(name As String) As Object
+        Return GetType(Global.CyclingDatabaseEditor.CyclingDatabaseEditor).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Form)
+    End Function
+
+    Private Sub Answer_Tick(sender As Object, e As EventArgs) Handles answerer.Tick
+        For Each dialog In Application.OpenForms.Cast(Of Form)().ToArray()
+            Select Case dialog.GetType().Name
+                Case "MessageBoxForm"
+                    Messages.Add(CStr(dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)))
+                    dialog.DialogResult = Answer
+                Case "DialogForm"
+                    Dim name = dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                    name.Text = Files.Dequeue()
+                    dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" Or b.Text = "Open").PerformClick()
+            End Select
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not Form.IsDisposed Then Form.Close()
+        Application.DoEvents()
+        answerer.Stop()
+        Environment.CurrentDirectory = oldDir
+        Try
+            Directory.Delete(Dir, True)
+        Catch ex As IOException
+        End Try
+    End Sub
+
+End Class
