@@ -340,7 +340,7 @@ Partial Public Class CyclingDatabaseEditor
                 pCyclist.Hide()
 
 
-                lignescsv = Split(SaveFileDialog.FileName, "\")
+                lignescsv = Split(SaveFileDialog.FileName, Path.DirectorySeparatorChar)
                 sztmp = LCase(lignescsv(UBound(lignescsv)))
 
                 If bStandAlone Then

@@ -338,7 +338,7 @@ Partial Public Class CyclingDatabaseEditor
     ''' </summary>
     Private Sub ExecuterCommandeDOS(ByVal exe As String, ByVal args As String)
         Dim myproc As Process
-        myproc = Process.Start(exe, args)
+        myproc = Process.Start(exe, args.Replace("\", "\\"))
         Do
             Sleep(100)
         Loop While myproc.HasExited = False

@@ -130,9 +130,9 @@ Partial Public Class CyclingDatabaseEditor
             SetDataCyclistPanel(CyclistDataGrid.GetRowData(CyclistDataGrid.GetCurrentLigne))
         Else
             ' A row index at or past the bound rows (for example the grid's empty new-row line) is
-            ' refused. The cursor is moved back to the last bound row.
+            ' refused. The cursor is moved back to the last bound row once this change is over.
             MsgBox(MSG_CRITICALOPERATION, MsgBoxStyle.Critical)
-            dgCyclist.CurrentRowIndex = CyclistDataGrid.iNumRowBinded - 1
+            BeginInvoke(New MethodInvoker(Sub() dgCyclist.CurrentRowIndex = CyclistDataGrid.iNumRowBinded - 1))
         End If
     End Sub
     Private Sub GridTeam_CurrentCellChanged(ByVal sender As Object, _
@@ -142,7 +142,7 @@ Partial Public Class CyclingDatabaseEditor
             SetDataTeamPanel(TeamDataGrid.GetRowData(TeamDataGrid.GetCurrentLigne))
         Else
             MsgBox(MSG_CRITICALOPERATION, MsgBoxStyle.Critical)
-            dgTeam.CurrentRowIndex = TeamDataGrid.iNumRowBinded - 1
+            BeginInvoke(New MethodInvoker(Sub() dgTeam.CurrentRowIndex = TeamDataGrid.iNumRowBinded - 1))
         End If
     End Sub
     Private Sub GridSponsor_CurrentCellChanged(ByVal sender As Object, _
@@ -152,7 +152,7 @@ Partial Public Class CyclingDatabaseEditor
             SetDataSponsorPanel(SponsorDataGrid.GetRowData(SponsorDataGrid.GetCurrentLigne))
         Else
             MsgBox(MSG_CRITICALOPERATION, MsgBoxStyle.Critical)
-            dgSponsor.CurrentRowIndex = SponsorDataGrid.iNumRowData - 1
+            BeginInvoke(New MethodInvoker(Sub() dgSponsor.CurrentRowIndex = SponsorDataGrid.iNumRowData - 1))
         End If
     End Sub
     Private Sub GridRace_CurrentCellChanged(ByVal sender As Object, _
@@ -160,7 +160,7 @@ Partial Public Class CyclingDatabaseEditor
         ' The race grid has no detail panel, so only the row limit is enforced.
         If dgRace.CurrentRowIndex >= RaceDataGrid.iNumRow Then
             MsgBox(MSG_CRITICALOPERATION, MsgBoxStyle.Critical)
-            dgRace.CurrentRowIndex = RaceDataGrid.iNumRow - 1
+            BeginInvoke(New MethodInvoker(Sub() dgRace.CurrentRowIndex = RaceDataGrid.iNumRow - 1))
         End If
     End Sub
     Private Sub GridStaff_CurrentCellChanged(ByVal sender As Object, _
@@ -171,7 +171,7 @@ Partial Public Class CyclingDatabaseEditor
             SetDataStaffPanel(StaffDataGrid.GetRowData(StaffDataGrid.GetCurrentLigne))
         Else
             MsgBox(MSG_CRITICALOPERATION, MsgBoxStyle.Critical)
-            dgStaff.CurrentRowIndex = StaffDataGrid.iNumRowData - 1
+            BeginInvoke(New MethodInvoker(Sub() dgStaff.CurrentRowIndex = StaffDataGrid.iNumRowData - 1))
         End If
     End Sub
 #End Region

@@ -23,6 +23,12 @@ Partial Public Class CyclingDatabaseEditor
 
         InitializeComponent()
 
+        ' Under Mono a DataGrid takes a current row only once it has a handle, which the grids of
+        ' the tabs not shown yet would lack when a reload or a new language renames their cells.
+        For Each grid As DataGrid In New DataGrid() {dgCyclist, dgTeam, dgSponsor, dgRace, dgStaff}
+            grid.Handle.ToString()
+        Next
+
         toolTip = New System.Windows.Forms.ToolTip(components)
         szaListDB = New String() {}
         szaListDir = New String() {}

@@ -579,6 +579,10 @@ Public Class DataGridSponsor
         szaListBudgetName(2) = szaModeRepBudget(5)
         szaListBudgetName(3) = szaModeRepBudget(7)
         szaListBudgetName(4) = szaModeRepBudget(9)
+        ' The names now follow the order of szListBudget, so their keys are taken from it too.
+        For i = 0 To 4
+            szaListBudgetKey(i) = szaModeRepBudget(2 * i)
+        Next
 
         cbBudget.Items.Clear()
         cbBudget.Items.AddRange(szaListBudgetName)
@@ -596,6 +600,9 @@ Public Class DataGridSponsor
         szaListIndustryName(10) = szaModeTypeIndustry(21)
         szaListIndustryName(11) = szaModeTypeIndustry(23)
         szaListIndustryName(12) = szaModeTypeIndustry(25)
+        For i = 0 To 12
+            szaListIndustryKey(i) = szaModeTypeIndustry(2 * i)
+        Next
 
         cbIndustry.Items.Clear()
         cbIndustry.Items.AddRange(szaListIndustryName)

@@ -711,13 +711,16 @@ Public Class DataGridStaff
                 End While
                 dgStaff.CurrentRowIndex = col
             End If
-            ' The new names replace the old ones in place, but the keys stay the same. This keeps
-            ' the name-to-key mapping used by SaveTable.
+            ' The new names replace the old ones in the order of szListMetier, and so do their keys,
+            ' which keeps the name-to-key mapping used by LoadTable and SaveTable.
             szaListRoleName(0) = szular(1)
 
             szaListRoleName(1) = szular(3)
 
             szaListRoleName(2) = szular(5)
+            For i = 0 To 2
+                szaListRoleKey(i) = szular(2 * i)
+            Next
 
 
             cbMetier.Items.Clear()

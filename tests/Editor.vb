@@ -26,6 +26,11 @@ Friend NotInheritable Class Editor
     Public Sub New(ParamArray files As String())
         Dir = Path.Combine(Path.GetTempPath(), "cde-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Dir)
+        ' The folder holds what the README's start folder holds: the stand-ins and the sample.
+        Dim bin = AppDomain.CurrentDomain.BaseDirectory
+        File.Copy(Path.Combine(bin, "CyclingCDBExporter.exe"), PathOf("CyclingCDBExporter.exe"))
+        File.Copy(Path.Combine(bin, "explorer.exe"), PathOf("explorer"))
+        File.Copy(Path.Combine(bin, "Sample.cdb"), PathOf("Sample.cdb"))
         For Each name In files
             File.WriteAllText(Path.Combine(Dir, name), "")
         Next
@@ -33,6 +38,13 @@ Friend NotInheritable Class Editor
         answerer.Start()
         Form = New Global.CyclingDatabaseEditor.CyclingDatabaseEditor()
         Form.Show()
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>Selects a database of the list and clicks one of the editor's buttons.</summary>
+    Public Sub Click(button As Button, Optional database As String = Nothing)
+        If database IsNot Nothing Then Form.lbDBList.SelectedItem = database
+        button.PerformClick()
         Application.DoEvents()
     End Sub
 

@@ -11,7 +11,7 @@ Public Class StartTests
             Assert.Equal(texts(2), ed.Form.Cyclist.Text)
             Assert.Equal(texts(14), ed.Form.bEdit.Text)
             Assert.Equal(texts(23), ed.Form.bSuppr.Text)
-            Assert.Equal({"Giro.cdb", "Tour.cdb"}, ed.Form.lbDBList.Items.Cast(Of String)().OrderBy(Function(s) s).ToArray())
+            Assert.Equal({"Giro.cdb", "Sample.cdb", "Tour.cdb"}, ed.Form.lbDBList.Items.Cast(Of String)().OrderBy(Function(s) s).ToArray())
             Assert.Contains("Français", ed.Form.cbLanguage.Items.Cast(Of String)())
             Assert.Equal("Français", File.ReadAllLines(ed.PathOf("config.cde"))(0))
             Assert.Equal(New Size(925, 675), ed.Form.Size)

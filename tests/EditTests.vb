@@ -1,0 +1,27 @@
+Imports System.Linq
+
+Public Class EditTests
+
+    <Fact>
+    Public Sub Edit_ShowsTheDatabaseWithNamesForKeys_AndNeedsASelection()
+        Using ed As New Editor()
+            ed.Click(ed.Form.bEdit)
+            Assert.Equal({CStr(ed.Field("MSG_NOSELECT"))}, ed.Messages)
+
+            ed.Click(ed.Form.bEdit, "Sample.cdb")
+            Dim f = ed.Form
+            Assert.EndsWith(" - Sample.cdb", f.Text)
+            Assert.True(f.TabControl.Visible)
+            Assert.Equal({"10", "Durand", "France", "Equipe Azur", "Oui", "True"},
+                         {f.dgCyclist(0, 0).ToString(), f.dgCyclist(0, 1), f.dgCyclist(0, 3), f.dgCyclist(0, 4), f.dgCyclist(0, 26), f.dgCyclist(0, 27).ToString()})
+            Assert.Equal("Non", f.dgCyclist(1, 26))
+            Assert.Equal({"Equipo Sol", "Espagne", "Belgique", "3"}, {f.dgTeam(2, 1), f.dgTeam(2, 4), f.dgTeam(2, 5), f.dgTeam(2, 6)})
+            Assert.Equal({"Trés important", "Banque", "Faible", "Energie"}, {f.dgSponsor(0, 5), f.dgSponsor(0, 6), f.dgSponsor(2, 5), f.dgSponsor(2, 6)})
+            Assert.Equal("Giro del Lago", f.dgRace(1, 1))
+            Assert.Equal({"Médecin", "Nationale", "Entraîneur", "Mythique", "Eclaireur"}, {f.dgStaff(0, 4), f.dgStaff(0, 5), f.dgStaff(1, 4), f.dgStaff(1, 5), f.dgStaff(2, 4)})
+            Assert.Equal({"Durand", "Pierre", "France", "Equipe Azur", "180"}, {f.TbLastName.Text, f.TbFirstName.Text, f.CbCountry.Text, f.CbTeam.Text, f.NumericSize.Text})
+            Assert.False(Directory.Exists(ed.PathOf("CSV")))
+        End Using
+    End Sub
+
+End Class

@@ -1,0 +1,38 @@
+Imports System.Linq
+
+Public Class SaveTests
+
+    <Fact>
+    Public Sub Save_WritesTheEditsIntoTheChosenDatabase_ListsIt_AndOpensIt()
+        Using ed As New Editor()
+            ed.Click(ed.Form.bEdit, "Sample.cdb")
+            ed.Form.TbLastName.Text = "Dupont"
+            ed.Files.Enqueue(ed.PathOf("edited.cdb"))
+            ed.Click(ed.Form.bSave)
+            Assert.True(File.Exists(ed.PathOf("edited.cdb")))
+            Assert.Contains("edited.cdb", ed.Form.lbDBList.Items.Cast(Of String)())
+            Assert.EndsWith(" - edited.cdb", ed.Form.Text)
+            Assert.Equal("Dupont", ed.Form.dgCyclist(0, 1))
+            Assert.Equal("Equipe Azur", ed.Form.dgCyclist(0, 4))
+            Assert.False(Directory.Exists(ed.PathOf("CSV")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub EditFiles_LeavesTheCsvFilesToTheBrowser_AndSaveFilesCarriesTheirEditsIntoANewDatabase()
+        Using ed As New Editor()
+            ed.Click(ed.Form.bEditOpenOffice, "Sample.cdb")
+            Assert.Equal({CStr(ed.Field("MSG_OPENOFFICE1")), CStr(ed.Field("MSG_OPENOFFICE2"))}, ed.Messages)
+            Dim csv = ed.PathOf(Path.Combine("CSV", "Cyclist.csv"))
+            Assert.True(ed.Form.bSaveOpenOffice.Enabled)
+            File.WriteAllText(csv, File.ReadAllText(csv).Replace(";Durand;", ";Dumont;"))
+
+            ed.Files.Enqueue(ed.PathOf("files.cdb"))
+            ed.Click(ed.Form.bSaveOpenOffice)
+            Assert.False(Directory.Exists(ed.PathOf("CSV")))
+            ed.Click(ed.Form.bEdit, "files.cdb")
+            Assert.Equal("Dumont", ed.Form.dgCyclist(0, 1))
+        End Using
+    End Sub
+
+End Class
