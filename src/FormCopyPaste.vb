@@ -17,6 +17,8 @@ Public Class FormCopyPaste
         bCopy.SetBounds(0, 0, 90, 20)
         bPaste.Text = "Paste"
         bPaste.SetBounds(0, 20, 90, 20)
+        ' A smaller font lets the buttons show their text in the 20 pixels each one has.
+        Font = New Font(Font.FontFamily, 7)
         FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         StartPosition = System.Windows.Forms.FormStartPosition.Manual
         ShowInTaskbar = False

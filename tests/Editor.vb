@@ -11,7 +11,7 @@ Friend NotInheritable Class Editor
     Implements IDisposable
 
     Public ReadOnly Dir As String
-    Public ReadOnly Form As Global.CyclingDatabaseEditor.CyclingDatabaseEditor
+    Public Form As Global.CyclingDatabaseEditor.CyclingDatabaseEditor
     ''' <summary>Texts of the message boxes answered so far.</summary>
     Public ReadOnly Messages As New List(Of String)
     ''' <summary>Full paths given, in order, to the file dialogs that open.</summary>
@@ -36,10 +36,32 @@ Friend NotInheritable Class Editor
         Next
         Environment.CurrentDirectory = Dir
         answerer.Start()
+        Start()
+    End Sub
+
+    Private Sub Start()
         Form = New Global.CyclingDatabaseEditor.CyclingDatabaseEditor()
         Form.Show()
         Application.DoEvents()
     End Sub
+
+    ''' <summary>Closes the editor and starts it again in the same folder.</summary>
+    Public Sub Restart()
+        Form.Close()
+        Application.DoEvents()
+        Start()
+    End Sub
+
+    ''' <summary>Raises an event of a control the way its window does, through its On... method.</summary>
+    Public Shared Sub Raise(control As Control, method As String, e As EventArgs)
+        control.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(control, {e})
+        Application.DoEvents()
+    End Sub
+
+    ''' <summary>The number of rows a grid shows.</summary>
+    Public Shared Function Rows(grid As DataGrid) As Integer
+        Return grid.BindingContext(grid.DataSource, grid.DataMember).Count
+    End Function
 
     ''' <summary>Selects a database of the list and clicks one of the editor's buttons.</summary>
     Public Sub Click(button As Button, Optional database As String = Nothing)
@@ -67,6 +89,9 @@ Friend NotInheritable Class Editor
                     Dim name = dialog.Controls.OfType(Of ComboBox)().First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                     name.Text = Files.Dequeue()
                     dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "Save" Or b.Text = "Open").PerformClick()
+                Case "Form"
+                    dialog.Controls.OfType(Of TextBox)().First().Text = Inputs.Dequeue()
+                    dialog.Controls.OfType(Of Button)().First(Function(b) b.Text = "OK").PerformClick()
             End Select
         Next
     End Sub

@@ -1,0 +1,77 @@
+Imports System.Linq
+
+Public Class DatabaseListTests
+
+    Private Shared Function Listed(ed As Editor) As String()
+        Return ed.Form.lbDBList.Items.Cast(Of String)().OrderBy(Function(s) s).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub Refresh_Browse_AndDrop_AddDatabases_ThatStayAcrossARefresh_WithTheirPathAsTooltip()
+        Using ed As New Editor("Tour.cdb")
+            Dim other = ed.PathOf("other")
+            Directory.CreateDirectory(other)
+            For Each name In {"Giro.cdb", "Vuelta.cdb", "notes.txt"}
+                File.WriteAllText(Path.Combine(other, name), "")
+            Next
+            File.WriteAllText(ed.PathOf("Late.cdb"), "")
+            ed.Click(ed.Form.bRefresh)
+            Assert.Equal({"Late.cdb", "Sample.cdb", "Tour.cdb"}, Listed(ed))
+
+            ed.Files.Enqueue(Path.Combine(other, "notes.txt"))
+            ed.Click(ed.Form.bExplore)
+            Assert.Equal({CStr(ed.Field("MSG_NOCDB"))}, ed.Messages)
+            ed.Files.Enqueue(Path.Combine(other, "Giro.cdb"))
+            ed.Click(ed.Form.bExplore)
+            Dim drop As New DataObject(DataFormats.FileDrop, {Path.Combine(other, "Vuelta.cdb"), Path.Combine(other, "notes.txt"), ed.PathOf("Local.cdb")})
+            For i = 1 To 2
+                Editor.Raise(ed.Form.lbDBList, "OnDragDrop", New DragEventArgs(drop, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
+            Next
+            ed.Click(ed.Form.bRefresh)
+            Assert.Equal({"Giro.cdb", "Late.cdb", "Sample.cdb", "Tour.cdb", "Vuelta.cdb"}, Listed(ed))
+
+            ed.Form.lbDBList.SelectedItem = "Giro.cdb"
+            Assert.Equal(other & "\Giro.cdb", DirectCast(ed.Field("toolTip"), ToolTip).GetToolTip(ed.Form.lbDBList))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Rename_AddsTheExtension_IgnoresAnEmptyName_RefusesAnExistingOne_AndTheTitleFollows()
+        Using ed As New Editor("Tour.cdb")
+            ed.Click(ed.Form.bEdit, "Sample.cdb")
+            ed.Inputs.Enqueue("Demo")
+            ed.Click(ed.Form.bRename, "Sample.cdb")
+            Assert.True(File.Exists(ed.PathOf("Demo.cdb")))
+            Assert.False(File.Exists(ed.PathOf("Sample.cdb")))
+            Assert.Equal({"Demo.cdb", "Tour.cdb"}, Listed(ed))
+            Assert.EndsWith(" - Demo.cdb", ed.Form.Text)
+
+            ed.Inputs.Enqueue("")
+            ed.Click(ed.Form.bRename, "Demo.cdb")
+            ed.Inputs.Enqueue("Tour.cdb")
+            ed.Click(ed.Form.bRename, "Demo.cdb")
+            Assert.Equal({CStr(ed.Field("MSG_FILEEXISTS"))}, ed.Messages)
+            Assert.Equal({"Demo.cdb", "Tour.cdb"}, Listed(ed))
+            Assert.NotEqual("", File.ReadAllText(ed.PathOf("Demo.cdb")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Delete_AsksFirst_DeletesTheFile_AndHidesTheEditingScreenOfTheOpenDatabase()
+        Using ed As New Editor("Tour.cdb")
+            ed.Click(ed.Form.bEdit, "Sample.cdb")
+            ed.Answer = DialogResult.Cancel
+            ed.Click(ed.Form.bSuppr, "Sample.cdb")
+            Assert.True(File.Exists(ed.PathOf("Sample.cdb")))
+            Assert.Equal(CStr(ed.Field("MSG_ASKDELETE")) & " Sample.cdb ?", ed.Messages.Single())
+
+            ed.Answer = DialogResult.OK
+            ed.Click(ed.Form.bSuppr, "Sample.cdb")
+            Assert.False(File.Exists(ed.PathOf("Sample.cdb")))
+            Assert.Equal({"Tour.cdb"}, Listed(ed))
+            Assert.False(ed.Form.TabControl.Visible)
+            Assert.False(ed.Form.bSave.Enabled)
+        End Using
+    End Sub
+
+End Class
