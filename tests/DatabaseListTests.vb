@@ -11,19 +11,21 @@ Public Class DatabaseListTests
         Using ed As New Editor("Tour.cdb")
             Dim other = ed.PathOf("other")
             Directory.CreateDirectory(other)
-            For Each name In {"Giro.cdb", "Vuelta.cdb", "notes.txt"}
+            For Each name In {"Giro.cdb", "Vuelta.cdb", "notes.txt", "Local.cdb"}
                 File.WriteAllText(Path.Combine(other, name), "")
             Next
             File.WriteAllText(ed.PathOf("Late.cdb"), "")
             ed.Click(ed.Form.bRefresh)
             Assert.Equal({"Late.cdb", "Sample.cdb", "Tour.cdb"}, Listed(ed))
 
-            ed.Files.Enqueue(Path.Combine(other, "notes.txt"))
-            ed.Click(ed.Form.bExplore)
-            Assert.Equal({CStr(ed.Field("MSG_NOCDB"))}, ed.Messages)
+            For Each name In {"notes.txt", "Local.cdb"}
+                ed.Files.Enqueue(Path.Combine(other, name))
+                ed.Click(ed.Form.bExplore)
+            Next
+            Assert.Equal({CStr(ed.Field("MSG_NOCDB")), CStr(ed.Field("MSG_INVALIDDB"))}, ed.Messages)
             ed.Files.Enqueue(Path.Combine(other, "Giro.cdb"))
             ed.Click(ed.Form.bExplore)
-            Dim drop As New DataObject(DataFormats.FileDrop, {Path.Combine(other, "Vuelta.cdb"), Path.Combine(other, "notes.txt"), ed.PathOf("Local.cdb")})
+            Dim drop As New DataObject(DataFormats.FileDrop, {Path.Combine(other, "Vuelta.cdb"), Path.Combine(other, "notes.txt"), Path.Combine(other, "Local.cdb")})
             For i = 1 To 2
                 Editor.Raise(ed.Form.lbDBList, "OnDragDrop", New DragEventArgs(drop, 0, 0, 0, DragDropEffects.Copy, DragDropEffects.Copy))
             Next

@@ -7,7 +7,8 @@
 '''       writes TARGET: the tables of SOURCE, each one replaced by CSV\Table.csv where that file is.
 ''' A path stands between two -vb and may hold spaces.
 ''' The database format is this stand-in's own, plain text: each table starts with a line [Table],
-''' followed by its CSV lines, header first, semicolon-separated.
+''' followed by its CSV lines, header first, semicolon-separated; lines before the first table
+''' are a free comment.
 ''' </summary>
 Module Exporter
 
