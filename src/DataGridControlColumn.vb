@@ -67,8 +67,9 @@ Public Class DataGridControlColumn
             bInEdit = False
             ctlInner.Hide()
             Try
-                If CStr(CallByName(ctlInner, szValueProperty, CallType.Get)) <> GetText(dataSource, rowNum) Then
-                    SetColumnValueAtRow(dataSource, rowNum, CallByName(ctlInner, szValueProperty, CallType.Get))
+                Dim value As Object = CallByName(ctlInner, szValueProperty, CallType.Get)
+                If CStr(value) <> GetText(dataSource, rowNum) Then
+                    SetColumnValueAtRow(dataSource, rowNum, value)
                 End If
             Catch ex As Exception
                 Return False
