@@ -174,6 +174,20 @@ Partial Public Class CyclingDatabaseEditor
             BeginInvoke(New MethodInvoker(Sub() dgStaff.CurrentRowIndex = StaffDataGrid.iNumRowData - 1))
         End If
     End Sub
+    ' Each filter ends by binding the grid again. The panel then shows the grid's current row,
+    ' unless the filter kept no row.
+    Private Sub GridCyclist_DataSourceChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgCyclist.DataSourceChanged
+        If CyclistDataGrid.iNumRowBinded <> 0 Then SetDataCyclistPanel(CyclistDataGrid.GetRowData(CyclistDataGrid.GetCurrentLigne))
+    End Sub
+    Private Sub GridTeam_DataSourceChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgTeam.DataSourceChanged
+        If TeamDataGrid.iNumRowBinded <> 0 Then SetDataTeamPanel(TeamDataGrid.GetRowData(TeamDataGrid.GetCurrentLigne))
+    End Sub
+    Private Sub GridSponsor_DataSourceChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgSponsor.DataSourceChanged
+        If SponsorDataGrid.iNumRowBinded <> 0 Then SetDataSponsorPanel(SponsorDataGrid.GetRowData(SponsorDataGrid.GetCurrentLigne))
+    End Sub
+    Private Sub GridStaff_DataSourceChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgStaff.DataSourceChanged
+        If StaffDataGrid.iNumRowBinded <> 0 Then SetDataStaffPanel(StaffDataGrid.GetRowData(StaffDataGrid.GetCurrentLigne))
+    End Sub
 #End Region
 #Region "DISPATCHERS"
     Private Sub SetDataCyclistPanel(ByVal Arg As String)

@@ -899,12 +899,8 @@ Partial Public Class CyclingDatabaseEditor
 
     End Sub
 
-    'Handles NumericCarac.TextChanged 
+    Private Sub NumericCarac_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericCarac.ValueChanged
 
-    Private Sub NumericCarac_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericCarac.TextChanged
-
-        ' This runs on the number box's TextChanged rather than ValueChanged, and it reads Value
-        ' for the filter.
         If CyclistDataGrid.IsCreated() Then
 
             If bNeedToSaveCyclistModif Then

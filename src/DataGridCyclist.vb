@@ -690,6 +690,7 @@ Public Sub FiltreTable(ByVal cbChampsCyclistIndex As Integer, ByVal tbValeurCycl
     Else
         dgCyclist.ReadOnly = True
     End If
+    dgCyclist.Enabled = iNumRowBinded <> 0
 
 End Sub
 
@@ -846,6 +847,7 @@ Public Sub FiltreTableCarac(ByVal cbChampsCyclistIndex As Integer, ByVal Numeric
     Else
         dgCyclist.ReadOnly = True
     End If
+    dgCyclist.Enabled = iNumRowBinded <> 0
 
 End Sub
 

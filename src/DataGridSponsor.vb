@@ -321,6 +321,7 @@ Public Class DataGridSponsor
         Else
             dgSponsor.ReadOnly = True
         End If
+        dgSponsor.Enabled = iNumRowBinded <> 0
 
     End Sub
 

@@ -471,6 +471,7 @@ Public Class DataGridStaff
         Else
             dgStaff.ReadOnly = True
         End If
+        dgStaff.Enabled = iNumRowBinded <> 0
     End Sub
 
     ''' <summary>

@@ -382,6 +382,7 @@ Public Class DataGridTeam
         Else
             dgTeam.ReadOnly = True
         End If
+        dgTeam.Enabled = iNumRowBinded <> 0
 
     End Sub
 

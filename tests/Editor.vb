@@ -58,6 +58,18 @@ Friend NotInheritable Class Editor
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Runs xdotool, which clicks and types on the screen as a user does, and lets the editor handle it.</summary>
+    Public Shared Sub Xdotool(args As String)
+        Dim run = Process.Start("xdotool", args)
+        Do Until run.HasExited
+            Application.DoEvents()
+        Loop
+        For wait = 1 To 10
+            Threading.Thread.Sleep(20)
+            Application.DoEvents()
+        Next
+    End Sub
+
     ''' <summary>The number of rows a grid shows.</summary>
     Public Shared Function Rows(grid As DataGrid) As Integer
         Return grid.BindingContext(grid.DataSource, grid.DataMember).Count

@@ -79,4 +79,72 @@ Public Class FilterTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub CharacteristicFilter_UsesTheNumberTypedInTheBox()
+        Using ed As New Editor()
+            ed.Click(ed.Form.bEdit, "Sample.cdb")
+            Dim f = ed.Form
+            f.cbFiltreCyclist.Checked = True
+            f.cbChampsCyclist.SelectedIndex = 10
+            f.cbComparateur.SelectedIndex = 2
+            f.NumericCarac.Focus()
+            Editor.Xdotool("key ctrl+a type 80")
+            Editor.Xdotool("key Return")
+            Assert.Equal(1, Editor.Rows(f.dgCyclist))
+            Assert.Equal("Janssens", f.dgCyclist(0, 1))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AFilterThatKeepsNoRow_LeavesTheEditorRunningWhenTheGridIsClicked_AndClearingItBringsTheRowsBack()
+        Using ed As New Editor()
+            ed.Click(ed.Form.bEdit, "Sample.cdb")
+            Dim f = ed.Form
+            For Each page In {Tuple.Create(f.Cyclist, f.dgCyclist, f.cbFiltreCyclist, f.cbChampsCyclist, f.tbValeurCyclist),
+                             Tuple.Create(f.Team, f.dgTeam, f.cbFiltreTeam, f.cbChampsTeam, f.tbValeurTeam),
+                             Tuple.Create(f.Sponsor, f.dgSponsor, f.cbFiltreSponsor, f.cbChampsSponsor, f.tbValeurSponsor),
+                             Tuple.Create(f.Staff, f.dgStaff, f.cbFiltreStaff, f.cbChampsStaff, f.tbValeurStaff)}
+                f.TabControl.SelectedTab = page.Item1
+                Editor.Raise(f.TabControl, "OnClick", EventArgs.Empty)
+                Dim count = Editor.Rows(page.Item2)
+                page.Item3.Checked = True
+                page.Item4.SelectedIndex = 0
+                page.Item5.Focus()
+                Editor.Xdotool("type zzz")
+                Assert.Equal(0, Editor.Rows(page.Item2))
+                Dim grid = page.Item2.PointToScreen(New Point(100, 60))
+                Editor.Xdotool(String.Format("mousemove {0} {1} click 1", grid.X, grid.Y))
+                Assert.False(f.IsDisposed)
+                page.Item5.Text = ""
+                Assert.Equal(count, Editor.Rows(page.Item2))
+                page.Item3.Checked = False
+            Next
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AfterAFilterChange_ThePanelShowsTheGridsCurrentRow_AndAnEditThereGoesToThatRow()
+        Using ed As New Editor()
+            ed.Click(ed.Form.bEdit, "Sample.cdb")
+            Dim f = ed.Form
+            f.dgCyclist.CurrentRowIndex = 1
+            Application.DoEvents()
+            Assert.Equal("Bianchi", f.TbLastName.Text)
+            f.cbFiltreCyclist.Checked = True
+            f.cbChampsCyclist.SelectedIndex = 0
+            f.tbValeurCyclist.Text = "jans"
+            Assert.Equal("Janssens", f.TbLastName.Text)
+            f.TbAgeDecline.Text = "35"
+            f.cbFiltreCyclist.Checked = False
+            Assert.Equal({"31", "35"}, {f.dgCyclist(1, 9).ToString(), f.dgCyclist(3, 9).ToString()})
+
+            f.TabControl.SelectedTab = f.Team
+            Editor.Raise(f.TabControl, "OnClick", EventArgs.Empty)
+            f.cbFiltreTeam.Checked = True
+            f.cbChampsTeam.SelectedIndex = 0
+            f.tbValeurTeam.Text = "sol"
+            Assert.Equal("Equipo Sol", f.tbTeamName.Text)
+        End Using
+    End Sub
+
 End Class

@@ -34,11 +34,7 @@ Public Class LayoutTests
         Using ed As New Editor()
             Dim start = ed.Form.DesktopLocation
             Dim grab = ed.Form.PointToScreen(New Point(300, 300))
-            Dim drag = Process.Start("xdotool", String.Format("mousemove {0} {1} mousedown 1 sleep 0.3 mousemove {2} {3} sleep 0.3 mouseup 1", grab.X, grab.Y, grab.X + 40, grab.Y + 25))
-            Do Until drag.HasExited
-                Application.DoEvents()
-            Loop
-            Application.DoEvents()
+            Editor.Xdotool(String.Format("mousemove {0} {1} mousedown 1 sleep 0.3 mousemove {2} {3} sleep 0.3 mouseup 1", grab.X, grab.Y, grab.X + 40, grab.Y + 25))
             Assert.Equal(New Point(start.X + 40, start.Y + 25), ed.Form.DesktopLocation)
         End Using
     End Sub
