@@ -166,18 +166,9 @@ Partial Public Class CyclingDatabaseEditor
         CbSponsorOtherCountry2.Items.Clear()
         CbSponsorOtherCountry2.Items.AddRange(szaListCountryName)
 
-        CbSponsorBudget.Items.Clear()
-        CbSponsorBudget.Items.AddRange(szaListBudgetName)
-        CbBranche.Items.Clear()
-        CbBranche.Items.AddRange(szaListIndustryName)
-
         CbCountryStaff.Items.Clear()
         CbCountryStaff.Items.AddRange(szaListCountryName)
 
-        cbRole.Items.Clear()
-        cbRole.Items.AddRange(szaListRoleName)
-        cbFame.Items.Clear()
-        cbFame.Items.AddRange(szaListFameName)
         cbSpecialite.Items.Clear()
         cbSpecialite.Items.AddRange(szaListSpecialityName)
 
@@ -190,6 +181,16 @@ Partial Public Class CyclingDatabaseEditor
             RaceDataGrid.RenameColumn(szRaceColumnName)
             StaffDataGrid.RenameColumn(szStaffColumnName, szListRole, szListFame)
         End If
+        ' RenameColumn puts these lists in the chosen language, so the panels take them after it.
+        CbSponsorBudget.Items.Clear()
+        CbSponsorBudget.Items.AddRange(szaListBudgetName)
+        CbBranche.Items.Clear()
+        CbBranche.Items.AddRange(szaListIndustryName)
+        cbRole.Items.Clear()
+        cbRole.Items.AddRange(szaListRoleName)
+        cbFame.Items.Clear()
+        cbFame.Items.AddRange(szaListFameName)
+
         If szWeather.Length > 0 Then
             CyclistDataGrid.RenameWeather(szWeather)
         End If
@@ -448,9 +449,7 @@ Partial Public Class CyclingDatabaseEditor
             SaveFileDialog.Filter = szFilter + "|*.cdb"
 
             If SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                ' Here the full path from the dialog is checked, unlike Save_Click, which checks
-                ' only the file name.
-                If CType(VerifDatabase(SaveFileDialog.FileName, False, False), Boolean) Then
+                If CType(VerifDatabase(System.IO.Path.GetFileName(SaveFileDialog.FileName), False, False), Boolean) Then
                     Cursor.Current = Cursors.WaitCursor
 
                     ' The workbook is saved and released before the exporter runs. The exporter is
@@ -526,7 +525,7 @@ Partial Public Class CyclingDatabaseEditor
         SaveFileDialog.Filter = szFilter + "|*.cdb"
 
         If SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            If CType(VerifDatabase(SaveFileDialog.FileName, False, False), Boolean) Then
+            If CType(VerifDatabase(System.IO.Path.GetFileName(SaveFileDialog.FileName), False, False), Boolean) Then
                 Cursor.Current = Cursors.WaitCursor
 
                 If bStandAlone Then

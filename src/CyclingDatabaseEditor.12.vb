@@ -127,6 +127,7 @@ Partial Public Class CyclingDatabaseEditor
                     End If
                     'Appliquer la supression
                     Kill(szaListDir(lbDBList.SelectedIndex) & "\" & szaListDB(lbDBList.SelectedIndex))
+                    If lbDBList.SelectedIndex < iCurDb Then iCurDb -= 1
                     DeleteFromListDB(lbDBList.SelectedIndex)
                     Call RefreshDBListe()
                 End If
@@ -156,7 +157,7 @@ Partial Public Class CyclingDatabaseEditor
         Dim ActualDir As String
 
         ActualDir = Environment.CurrentDirectory
-        OpenFileDialog.Filter = szFilterExcel & "|*.cdb"
+        OpenFileDialog.Filter = szFilter & "|*.cdb"
 
         If OpenFileDialog.ShowDialog = Windows.Forms.DialogResult.OK Then
             If VerifDatabase(System.IO.Path.GetFileName(OpenFileDialog.FileName), False, False) Then

@@ -76,4 +76,30 @@ Public Class DatabaseListTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub DeletingADatabaseListedAboveTheEditedOne_LeavesSaveOnTheEditedDatabase()
+        Using ed As New Editor()
+            Dim sample = File.ReadAllText(ed.PathOf("Sample.cdb"))
+            For Each name In {"Sample.cdb", "Giro.cdb", "Tour.cdb"}
+                File.WriteAllText(ed.PathOf(name), sample.Replace("4;Belgique", "4;" & name))
+            Next
+            ed.Click(ed.Form.bRefresh)
+            Dim listed = ed.Form.lbDBList.Items.Cast(Of String)().ToArray()
+            ed.Click(ed.Form.bEdit, listed(2))
+            ed.Click(ed.Form.bSuppr, listed(0))
+            ed.Files.Enqueue(ed.PathOf("new.cdb"))
+            ed.Click(ed.Form.bSave)
+            Assert.Contains(vbLf & "4;" & listed(2) & vbLf, File.ReadAllText(ed.PathOf("new.cdb")).Replace(vbCr, ""))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Browse_OffersDatabasesInItsDialog()
+        Using ed As New Editor()
+            ed.Files.Enqueue(ed.PathOf("Sample.cdb"))
+            ed.Click(ed.Form.bExplore)
+            Assert.Equal(CStr(ed.Field("szFilter")) & "|*.cdb", ed.Form.OpenFileDialog.Filter)
+        End Using
+    End Sub
+
 End Class

@@ -40,4 +40,27 @@ Public Class LanguageAndClosingTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub ALanguageChosenBeforeEdit_FillsThePanelLists_AndTheirChoicesAreSavedWithTheirKeys()
+        Using ed As New Editor()
+            Dim english = File.ReadAllText(ed.PathOf("Français.txt")).Replace("1;Trés important;2;Important;3;Moyen;4;Faible;5;Trés faible", "1;Very high;2;High;3;Medium;4;Low;5;Very low").Replace("4;Médecin;5;Entraîneur;14;Eclaireur", "4;Doctor;5;Coach;14;Scout")
+            File.WriteAllText(ed.PathOf("English.txt"), english)
+            ed.Restart()
+            Dim f = ed.Form
+            f.cbLanguage.SelectedItem = "English"
+            ed.Click(f.bEdit, "Sample.cdb")
+            f.TabControl.SelectedTab = f.Sponsor
+            Editor.Raise(f.TabControl, "OnClick", EventArgs.Empty)
+            f.CbSponsorBudget.SelectedItem = "High"
+            f.TabControl.SelectedTab = f.Staff
+            Editor.Raise(f.TabControl, "OnClick", EventArgs.Empty)
+            f.cbRole.SelectedItem = "Coach"
+            ed.Files.Enqueue(ed.PathOf("english.cdb"))
+            ed.Click(f.bSave)
+            Dim saved = File.ReadAllLines(ed.PathOf("english.cdb"))
+            Assert.Contains("1;Banque Azur;1;4;0;2;1", saved)
+            Assert.Contains("1;Martin;Paul;1;5;2;5;0;0", saved)
+        End Using
+    End Sub
+
 End Class

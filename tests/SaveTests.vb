@@ -35,4 +35,22 @@ Public Class SaveTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SaveExcel_AndSaveFiles_RefuseAProtectedName_AsSaveDoes()
+        Using ed As New Editor()
+            ed.Files.Enqueue(ed.PathOf("Sample.cdb.xls"))
+            ed.Click(ed.Form.bEditExcel, "Sample.cdb")
+            ed.Files.Enqueue(ed.PathOf("Sample.cdb.xls"))
+            ed.Files.Enqueue(ed.PathOf("Local.cdb"))
+            ed.Click(ed.Form.bSaveExcel)
+            Assert.False(File.Exists(ed.PathOf("Local.cdb")))
+            ed.Click(ed.Form.bEditOpenOffice, "Sample.cdb")
+            ed.Files.Enqueue(ed.PathOf("Local.cdb"))
+            ed.Click(ed.Form.bSaveOpenOffice)
+            Assert.False(File.Exists(ed.PathOf("Local.cdb")))
+            Dim refusal = CStr(ed.Field("MSG_INVALIDDB"))
+            Assert.Equal({refusal, CStr(ed.Field("MSG_OPENOFFICE1")), CStr(ed.Field("MSG_OPENOFFICE2")), refusal}, ed.Messages)
+        End Using
+    End Sub
+
 End Class
