@@ -26,8 +26,7 @@ Public Class CopyPasteTests
             Assert.Equal({"30", "Durand", "Pierre", "France", "Equipe Azur", "Oui"},
                          {f.dgCyclist(2, 0).ToString(), f.dgCyclist(2, 1), f.dgCyclist(2, 2), f.dgCyclist(2, 3), f.dgCyclist(2, 4), f.dgCyclist(2, 26)})
 
-            f.TabControl.SelectedTab = f.Team
-            Editor.Raise(f.TabControl, "OnClick", EventArgs.Empty)
+            ed.ShowTab(f.Team)
             Assert.Equal(20, RightClick(ed, f.dgTeam, 1).Height)
         End Using
     End Sub

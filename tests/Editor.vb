@@ -58,6 +58,12 @@ Friend NotInheritable Class Editor
         Application.DoEvents()
     End Sub
 
+    ''' <summary>Selects a tab and raises the click that the editor handles when a user picks it.</summary>
+    Public Sub ShowTab(page As TabPage)
+        Form.TabControl.SelectedTab = page
+        Raise(Form.TabControl, "OnClick", EventArgs.Empty)
+    End Sub
+
     ''' <summary>Runs xdotool, which clicks and types on the screen as a user does, and lets the editor handle it.</summary>
     Public Shared Sub Xdotool(args As String)
         Dim run = Process.Start("xdotool", args)

@@ -66,8 +66,7 @@ Public Class FilterTests
         Using ed As New Editor()
             ed.Click(ed.Form.bEdit, "Sample.cdb")
             Dim f = ed.Form
-            f.TabControl.SelectedTab = f.Team
-            Editor.Raise(f.TabControl, "OnClick", EventArgs.Empty)
+            ed.ShowTab(f.Team)
             f.cbFiltreTeam.Checked = True
             f.cbChampsTeam.SelectedIndex = 1
             f.tbValeurTeam.Text = "sq"
@@ -104,8 +103,7 @@ Public Class FilterTests
                              Tuple.Create(f.Team, f.dgTeam, f.cbFiltreTeam, f.cbChampsTeam, f.tbValeurTeam),
                              Tuple.Create(f.Sponsor, f.dgSponsor, f.cbFiltreSponsor, f.cbChampsSponsor, f.tbValeurSponsor),
                              Tuple.Create(f.Staff, f.dgStaff, f.cbFiltreStaff, f.cbChampsStaff, f.tbValeurStaff)}
-                f.TabControl.SelectedTab = page.Item1
-                Editor.Raise(f.TabControl, "OnClick", EventArgs.Empty)
+                ed.ShowTab(page.Item1)
                 Dim count = Editor.Rows(page.Item2)
                 page.Item3.Checked = True
                 page.Item4.SelectedIndex = 0
@@ -138,8 +136,7 @@ Public Class FilterTests
             f.cbFiltreCyclist.Checked = False
             Assert.Equal({"31", "35"}, {f.dgCyclist(1, 9).ToString(), f.dgCyclist(3, 9).ToString()})
 
-            f.TabControl.SelectedTab = f.Team
-            Editor.Raise(f.TabControl, "OnClick", EventArgs.Empty)
+            ed.ShowTab(f.Team)
             f.cbFiltreTeam.Checked = True
             f.cbChampsTeam.SelectedIndex = 0
             f.tbValeurTeam.Text = "sol"

@@ -49,11 +49,9 @@ Public Class LanguageAndClosingTests
             Dim f = ed.Form
             f.cbLanguage.SelectedItem = "English"
             ed.Click(f.bEdit, "Sample.cdb")
-            f.TabControl.SelectedTab = f.Sponsor
-            Editor.Raise(f.TabControl, "OnClick", EventArgs.Empty)
+            ed.ShowTab(f.Sponsor)
             f.CbSponsorBudget.SelectedItem = "High"
-            f.TabControl.SelectedTab = f.Staff
-            Editor.Raise(f.TabControl, "OnClick", EventArgs.Empty)
+            ed.ShowTab(f.Staff)
             f.cbRole.SelectedItem = "Coach"
             ed.Files.Enqueue(ed.PathOf("english.cdb"))
             ed.Click(f.bSave)

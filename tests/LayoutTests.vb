@@ -21,8 +21,7 @@ Public Class LayoutTests
             Assert.Equal(CStr(ed.Field("szHideCommandes")), f.bShowHideCommandes.Text)
 
             For Each page In {f.Team, f.Race, f.Staff}
-                f.TabControl.SelectedTab = page
-                Editor.Raise(f.TabControl, "OnClick", EventArgs.Empty)
+                ed.ShowTab(page)
                 Assert.Equal({page Is f.Team, page Is f.Staff, False, page IsNot f.Race},
                              {f.pTeam.Visible And f.pFiltreTeam.Visible, f.pStaff.Visible And f.pFiltreStaff.Visible, f.pCyclist.Visible, f.bShowHideCarac.Visible})
             Next
