@@ -147,12 +147,12 @@ Partial Public Class CyclingDatabaseEditor
     End Sub
     Private Sub GridSponsor_CurrentCellChanged(ByVal sender As Object, _
                                                 ByVal e As System.EventArgs) Handles dgSponsor.CurrentCellChanged
-        ' The sponsor grid is limited by iNumRowData instead of iNumRowBinded.
-        If dgSponsor.CurrentRowIndex < SponsorDataGrid.iNumRowData Then
+        ' The same guard, using the sponsor grid's bound row count.
+        If dgSponsor.CurrentRowIndex < SponsorDataGrid.iNumRowBinded Then
             SetDataSponsorPanel(SponsorDataGrid.GetRowData(SponsorDataGrid.GetCurrentLigne))
         Else
             MsgBox(MSG_CRITICALOPERATION, MsgBoxStyle.Critical)
-            BeginInvoke(New MethodInvoker(Sub() dgSponsor.CurrentRowIndex = SponsorDataGrid.iNumRowData - 1))
+            BeginInvoke(New MethodInvoker(Sub() dgSponsor.CurrentRowIndex = SponsorDataGrid.iNumRowBinded - 1))
         End If
     End Sub
     Private Sub GridRace_CurrentCellChanged(ByVal sender As Object, _
@@ -639,11 +639,13 @@ Partial Public Class CyclingDatabaseEditor
 
                 End If
             End While
-            ' This close is only reached when the whole file was read without an exception.
+            ' The catch below closes the file too when a line fails.
             FileClose(index)
 
         Catch ex As Exception
-
+            FileClose(index)
+            ' A line that failed after its name slot was added leaves no key for it.
+            ReDim Preserve szaListTeamName(UBound(szaListTeamKey))
         End Try
         ' Exchange sort by team name. After pass k, slot k holds the smallest name found in slots
         ' k to the end. Example: with names {"C","A"} at slots 0 and 1, the single pass swaps them

@@ -20,8 +20,8 @@ Partial Public Class CyclingDatabaseEditor
 
         fileNum = FreeFile()
 
-        ' Any error while opening or reading is swallowed. The lists then keep the placeholder
-        ' plus every line read before the error.
+        ' Any error while opening or reading closes the file and is reported. The lists then keep
+        ' the placeholder plus every line read before the error.
         Try
 
             FileOpen(fileNum, System.Environment.CurrentDirectory & "\CSV\Country.csv", OpenMode.Input, OpenAccess.Read)
@@ -56,7 +56,10 @@ Partial Public Class CyclingDatabaseEditor
             FileClose(fileNum)
 
         Catch ex As Exception
-
+            FileClose(fileNum)
+            MsgBox("Pb pour charger la liste Country : " & ex.ToString)
+            ' A line that failed after its name slot was added leaves no key for it.
+            ReDim Preserve szaListCountryName(UBound(szaListCountryKey))
         End Try
 
         ' This uses the same parallel exchange sort by name, so keys stay aligned with their

@@ -13,7 +13,7 @@ Public Class DataGridCyclist
     Dim bCyclistFiltreExisting As Boolean = False
     ''' <summary>
     ''' iNumRowData counts the rows loaded from the file. iNumRowBinded counts the rows copied by
-    ''' the last filter and bounds SaveModif.
+    ''' the last filter, less those deleted in the grid, and bounds SaveModif.
     ''' </summary>
     Public iNumRowData As Integer = 0
     Public iNumRowBinded As Integer = 0
@@ -383,8 +383,8 @@ Public Sub LoadTable()
     iNumRowData = 0
     Fentree = FreeFile()
 
-    ' Every failure, from a missing file to a bad line, is swallowed by the catch. Rows read
-    ' before the failure stay in the table.
+    ' Every failure, from a missing file to a bad line, ends in the catch, which closes the file
+    ' and reports it. Rows read before the failure stay in the table.
     Try
         FileOpen(Fentree, System.Environment.CurrentDirectory & "\CSV\Cyclist.csv", OpenMode.Input, OpenAccess.Read, OpenShare.Default, -1)
         Do While Not EOF(Fentree)
@@ -485,6 +485,8 @@ Public Sub LoadTable()
         Loop
         FileClose(Fentree)
     Catch ex As System.Exception
+        FileClose(Fentree)
+        MsgBox("Pb pour charger la table Cyclist : " & ex.ToString)
     End Try
 End Sub
 
@@ -500,7 +502,12 @@ Public Sub SaveTable(ByVal path As String)
     Dim trouve As Boolean = True
     tgtFile = FreeFile()
 
-    FileOpen(tgtFile, System.Environment.CurrentDirectory & "\CSV\Cyclist.csv", OpenMode.Output, OpenAccess.Write, OpenShare.Default, -1)
+    Try
+        FileOpen(tgtFile, System.Environment.CurrentDirectory & "\CSV\Cyclist.csv", OpenMode.Output, OpenAccess.Write, OpenShare.Default, -1)
+    Catch ex As System.Exception
+        MsgBox("Pb pour sauver la table Cyclist : " & ex.ToString)
+        Exit Sub
+    End Try
 
     ' The header goes first because LoadTable always skips the first line.
     PrintLine(tgtFile, "Cyclist ID;ID Team;ID Country;ID Photo;Lastname;Firstname;Size;Birth Day;Birth Month;Birth Year;Age Decline;Year Neo pro;ID Temp Favorite;ID Temp Detestee;ID Weather Favorit;ID Weather Deteste;Plain;Mountain;Downhilling;Cobble;Time Trial;Sprint;Acceleration;Endurance;Resistance;Recuperation;Hill;Baroudeur;Charac Exploded;Potentiel;National Champion;National ITT Champion;Is World Champion;Is World ITT Champion;Was World Champion;Was National Champion;Level;Level Points;Pro;Social;Media")
@@ -615,6 +622,7 @@ Public Sub FiltreTable(ByVal cbChampsCyclistIndex As Integer, ByVal tbValeurCycl
     Dim pks(0) As DataColumn
     pks(0) = dtCyclistToBind.Columns("ID Cyclist")
     dtCyclistToBind.PrimaryKey = pks
+    AddHandler dtCyclistToBind.RowDeleting, AddressOf CyclistToBind_RowDeleting
 
     ' myDataSet now holds only the filtered copy. UnbindDataToDataGrid works on this set.
     myDataSet = New DataSet()
@@ -776,6 +784,7 @@ Public Sub FiltreTableCarac(ByVal cbChampsCyclistIndex As Integer, ByVal Numeric
     Dim pks(0) As DataColumn
     pks(0) = dtCyclistToBind.Columns("ID Cyclist")
     dtCyclistToBind.PrimaryKey = pks
+    AddHandler dtCyclistToBind.RowDeleting, AddressOf CyclistToBind_RowDeleting
 
     myDataSet = New DataSet()
     myDataSet.Tables.Add(dtCyclistToBind)
@@ -885,6 +894,15 @@ Private Function CheckCyclistCaracRow(ByVal cbChampsCyclistIndex As Integer, ByV
         End If
     End If
 End Function
+
+''' <summary>
+''' A row deleted in the grid leaves dtCyclistData as well, and the bound count follows, so
+''' SaveModif and SaveTable see the deletion.
+''' </summary>
+Private Sub CyclistToBind_RowDeleting(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
+    dtCyclistData.Rows.Find(e.Row("ID Cyclist")).Delete()
+    iNumRowBinded = iNumRowBinded - 1
+End Sub
 
 ''' <summary>
 ''' Copies the edits made in the filtered grid back into dtCyclistData, the table SaveTable writes.

@@ -150,7 +150,8 @@ Public Class DataGridRace
 
 
         Catch ex As Exception
-
+            FileClose(nFileNr)
+            MsgBox("Pb pour charger la table Race : " & ex.ToString)
         End Try
 
 
@@ -189,7 +190,7 @@ Public Class DataGridRace
 
 
         Catch ex As Exception
-
+            MsgBox("Pb pour sauver la table Race : " & ex.ToString)
         End Try
 
     End Sub

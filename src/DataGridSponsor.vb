@@ -201,7 +201,8 @@ Public Class DataGridSponsor
 
             FileClose(iFileNumber)
         Catch ex As Exception
-
+            FileClose(iFileNumber)
+            MsgBox("Pb pour charger la table Sponsor : " & ex.ToString)
         End Try
 
         Return
@@ -238,7 +239,7 @@ Public Class DataGridSponsor
             Next
             FileClose(FileWriteNumber)
         Catch ex As Exception
-
+            MsgBox("Pb pour sauver la table Sponsor : " & ex.ToString)
         End Try
 
     End Sub
@@ -281,6 +282,7 @@ Public Class DataGridSponsor
         Dim keys(0) As DataColumn
         keys(0) = dtSponsorToBind.Columns("ID Sponsor")
         dtSponsorToBind.PrimaryKey = keys
+        AddHandler dtSponsorToBind.RowDeleting, AddressOf SponsorToBind_RowDeleting
 
         myDataSet = New DataSet()
         myDataSet.Tables.Add(dtSponsorToBind)
@@ -345,6 +347,15 @@ Public Class DataGridSponsor
 
     End Function
 
+
+    ''' <summary>
+    ''' A row deleted in the grid leaves dtSponsorData as well, and the bound count follows, so
+    ''' SaveModif and SaveTable see the deletion.
+    ''' </summary>
+    Private Sub SponsorToBind_RowDeleting(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
+        dtSponsorData.Rows.Find(e.Row("ID Sponsor")).Delete()
+        iNumRowBinded -= 1
+    End Sub
 
     Public Sub SaveModif()
 

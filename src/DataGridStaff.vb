@@ -18,7 +18,8 @@ Public Class DataGridStaff
     ''' </summary>
     Public iNumRowData As Integer = 0
     ''' <summary>
-    ''' Number of rows copied into the filtered table. SaveModif loops over only this many rows.
+    ''' Number of rows copied into the filtered table, less those deleted in the grid. SaveModif
+    ''' loops over only this many rows.
     ''' </summary>
     Public iNumRowBinded As Integer = 0
     ''' <summary>
@@ -313,6 +314,8 @@ Public Class DataGridStaff
             End While
             FileClose(iFileNumber)
         Catch ex As Exception
+            FileClose(iFileNumber)
+            MsgBox("Pb pour charger la table Staff : " & ex.ToString)
         End Try
 
     End Sub
@@ -354,6 +357,7 @@ Public Class DataGridStaff
             Next
             FileClose(iFileNumber)
         Catch ex As Exception
+            MsgBox("Pb pour sauver la table Staff : " & ex.ToString)
         End Try
     End Sub
 
@@ -430,6 +434,7 @@ Public Class DataGridStaff
         Dim cols(0) As DataColumn
         cols(0) = dtStaffToBind.Columns("ID Staff")
         dtStaffToBind.PrimaryKey = cols
+        AddHandler dtStaffToBind.RowDeleting, AddressOf StaffToBind_RowDeleting
 
         ' ! Important : la dtStaffData doit ensuite être ajoutée au dataSet mydataset avant d'être lié au Datagrid
         myDataSet = New DataSet()
@@ -489,6 +494,15 @@ Public Class DataGridStaff
 #End Region
 
 #Region " Modification de la table "
+    ''' <summary>
+    ''' A row deleted in the grid leaves dtStaffData as well, and the bound count follows, so
+    ''' SaveModif and SaveTable see the deletion.
+    ''' </summary>
+    Private Sub StaffToBind_RowDeleting(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
+        dtStaffData.Rows.Find(e.Row("ID Staff")).Delete()
+        iNumRowBinded = iNumRowBinded - 1
+    End Sub
+
     'Sauvegarde des données du DataGrid dans la DataTable
     Public Sub SaveModif()
         Dim i As Integer
@@ -617,14 +631,14 @@ Public Class DataGridStaff
     Public Sub ModifyDataWithPanel(ByVal column As Integer, ByVal val As String)
         Try
             ' Column 7 is ID Random. When the value cannot be assigned directly, the catch sets
-            ' its check state instead.
+            ' its Boolean value instead.
             dgStaff.Item(dgStaff.CurrentRowIndex, column) = val
         Catch ex As Exception 'Renévoi un bug quand décoche la case (ne arrive pas à valeur boolean)
             If column = 7 Then
                 If val = "True" Then
-                    dgStaff.Item(dgStaff.CurrentRowIndex, column).Checked = True
+                    dgStaff.Item(dgStaff.CurrentRowIndex, column) = True
                 Else
-                    dgStaff.Item(dgStaff.CurrentRowIndex, column).Checked = False
+                    dgStaff.Item(dgStaff.CurrentRowIndex, column) = False
                 End If
             End If
         End Try

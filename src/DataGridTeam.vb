@@ -4,7 +4,7 @@ Public Class DataGridTeam
     Private bTeamFiltreExisting As Boolean = False
     ''' <summary>
     ''' iNumRowData counts rows loaded from the file. iNumRowBinded counts rows in the filtered
-    ''' table and bounds the merge in SaveModif.
+    ''' table, less those deleted in the grid, and bounds the merge in SaveModif.
     ''' </summary>
     Public iNumRowData As Integer = 0
     Public iNumRowBinded As Integer = 0
@@ -183,7 +183,7 @@ Public Class DataGridTeam
 
     ''' <summary>
     ''' This rebuilds dtTeamData from the CSV file in the current directory. Any error stops the
-    ''' load silently.
+    ''' load, closes the file and is reported.
     ''' </summary>
     Public Sub LoadTable()
 
@@ -266,13 +266,15 @@ Public Class DataGridTeam
             FileClose(oFile)
 
         Catch ex As Exception
+            FileClose(oFile)
+            MsgBox("Pb pour charger la table Team : " & ex.ToString)
         End Try
 
     End Sub
 
     ''' <summary>
-    ''' Names in the grid are saved as their codes under path\CSV\Team.csv. Any error on opening the
-    ''' file is ignored.
+    ''' Names in the grid are saved as their codes under path\CSV\Team.csv. An error on opening the
+    ''' file is reported.
     ''' </summary>
     Public Sub SaveTable(ByVal path As String)
 
@@ -299,6 +301,7 @@ Public Class DataGridTeam
             Next
             FileClose(file)
         Catch ex As Exception
+            MsgBox("Pb pour sauver la table Team : " & ex.ToString)
         End Try
     End Sub
 
@@ -332,6 +335,7 @@ Public Class DataGridTeam
         Dim pk(0) As DataColumn
         pk(0) = dtTeamToBind.Columns("ID Team")
         dtTeamToBind.PrimaryKey = pk
+        AddHandler dtTeamToBind.RowDeleting, AddressOf TeamToBind_RowDeleting
 
         ' myDataSet is replaced, so from here on it holds only the filtered table.
         myDataSet = New DataSet
@@ -398,6 +402,15 @@ Public Class DataGridTeam
         End If
 
     End Function
+
+    ''' <summary>
+    ''' A row deleted in the grid leaves dtTeamData as well, and the bound count follows, so
+    ''' SaveModif and SaveTable see the deletion.
+    ''' </summary>
+    Private Sub TeamToBind_RowDeleting(ByVal sender As Object, ByVal e As DataRowChangeEventArgs)
+        dtTeamData.Rows.Find(e.Row("ID Team")).Delete()
+        iNumRowBinded = iNumRowBinded - 1
+    End Sub
 
     Public Sub SaveModif()
 

@@ -24,4 +24,28 @@ Public Class EditTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub AShortLineInATable_IsReported_AndTheTablesAreStillSaved()
+        Using ed As New Editor()
+            Dim sample = File.ReadAllText(ed.PathOf("Sample.cdb"))
+            For Each line In {"1;Equipe Azur;", "10;Durand;", "1;Banque Azur;", "1;Tour de Provence", "1;Martin;"}
+                Dim at = sample.IndexOf(vbLf, sample.IndexOf(line)) + 1
+                sample = sample.Insert(at, "99" & vbLf)
+            Next
+            File.WriteAllText(ed.PathOf("Short.cdb"), sample)
+            ed.Click(ed.Form.bRefresh)
+            ed.Click(ed.Form.bEdit, "Short.cdb")
+            Dim tables = ed.Messages.Where(Function(m) m.StartsWith("Pb pour charger la table ")).Select(Function(m) m.Split(" "c)(5))
+            Assert.Equal({"Cyclist", "Race", "Sponsor", "Staff", "Team"}, tables.OrderBy(Function(t) t))
+
+            ed.Files.Enqueue(ed.PathOf("saved.cdb"))
+            ed.Click(ed.Form.bSave)
+            Dim saved = File.ReadAllLines(ed.PathOf("saved.cdb"))
+            Assert.Contains("Identifiant;Nom", saved)
+            For Each header In {"Cyclist ID;", "Identifiant;Nom;Abbréviation;", "Identifiant;Nom;Pays;Autre Pays 1;", "Identifiant;Nom;Prénom;"}
+                Assert.Contains(saved, Function(l) l.StartsWith(header))
+            Next
+        End Using
+    End Sub
+
 End Class

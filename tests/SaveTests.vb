@@ -53,4 +53,16 @@ Public Class SaveTests
         End Using
     End Sub
 
+    <Fact>
+    Public Sub SavingATable_WhoseFolderIsMissing_IsReported()
+        Using ed As New Editor()
+            ed.Click(ed.Form.bEdit, "Sample.cdb")
+            For Each grid In {"CyclistDataGrid", "TeamDataGrid", "SponsorDataGrid", "RaceDataGrid", "StaffDataGrid"}
+                ed.Field(grid).SaveTable(ed.Dir)
+            Next
+            Dim tables = ed.Messages.Where(Function(m) m.StartsWith("Pb pour sauver la table ")).Select(Function(m) m.Split(" "c)(5))
+            Assert.Equal({"Cyclist", "Race", "Sponsor", "Staff", "Team"}, tables.OrderBy(Function(t) t))
+        End Using
+    End Sub
+
 End Class
