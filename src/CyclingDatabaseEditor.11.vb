@@ -516,6 +516,8 @@ Partial Public Class CyclingDatabaseEditor
     End Sub
 
     Private Sub SaveOpenOffice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bSaveOpenOffice.Click
+        Dim CurrentDir As String = Environment.CurrentDirectory
+
         If lbDBList.SelectedIndex <> -1 Then
             SaveFileDialog.FileName = CStr(lbDBList.SelectedItem)
         Else
@@ -525,6 +527,9 @@ Partial Public Class CyclingDatabaseEditor
         SaveFileDialog.Filter = szFilter + "|*.cdb"
 
         If SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
+            ' The dialog can change the current directory; the exporter and ".\CSV\" need the
+            ' starting folder, where the CSV files are.
+            Environment.CurrentDirectory = CurrentDir
             If CType(VerifDatabase(System.IO.Path.GetFileName(SaveFileDialog.FileName), False, False), Boolean) Then
                 Cursor.Current = Cursors.WaitCursor
 

@@ -124,6 +124,7 @@ Partial Public Class CyclingDatabaseEditor
                         pFiltreStaff.Hide()
                         pCyclist.Hide()
                         bSave.Enabled = False
+                        iCurDb = -1
                     End If
                     'Appliquer la supression
                     Kill(szaListDir(lbDBList.SelectedIndex) & "\" & szaListDB(lbDBList.SelectedIndex))
@@ -348,9 +349,11 @@ Partial Public Class CyclingDatabaseEditor
 
     Private Sub DBList_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbDBList.SelectedIndexChanged
         ' A tooltip with the full path is set only for entries outside the current folder, where
-        ' the name alone does not show the location.
-        If szaListDir(lbDBList.SelectedIndex) <> Environment.CurrentDirectory Then
+        ' the name alone does not show the location; other entries, or none, clear it.
+        If lbDBList.SelectedIndex <> -1 AndAlso szaListDir(lbDBList.SelectedIndex) <> Environment.CurrentDirectory Then
             toolTip.SetToolTip(lbDBList, szaListDir(lbDBList.SelectedIndex) & "\" & szaListDB(lbDBList.SelectedIndex))
+        Else
+            toolTip.SetToolTip(lbDBList, "")
         End If
     End Sub
 

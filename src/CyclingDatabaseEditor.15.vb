@@ -422,8 +422,13 @@ Partial Public Class CyclingDatabaseEditor
             If CyclistDataGrid.IsCreated() Then
 
                 ' The cyclist filter takes a comparator as a third argument. The team, sponsor and
-                ' staff filters take only a field and a value.
-                CyclistDataGrid.FiltreTable(cbChampsCyclist.SelectedIndex, tbValeurCyclist.Text, cbComparateur.SelectedIndex)
+                ' staff filters take only a field and a value. A numeric field (7 to 24) is
+                ' filtered on the number box, as the field picker does.
+                If cbChampsCyclist.SelectedIndex >= 7 And cbChampsCyclist.SelectedIndex <= 24 Then
+                    CyclistDataGrid.FiltreTableCarac(cbChampsCyclist.SelectedIndex, CInt(NumericCarac.Value), cbComparateur.SelectedIndex)
+                Else
+                    CyclistDataGrid.FiltreTable(cbChampsCyclist.SelectedIndex, tbValeurCyclist.Text, cbComparateur.SelectedIndex)
+                End If
 
             End If
 

@@ -67,6 +67,7 @@ Public Class CyclingExcel
       wsSponsor = wb.Worksheets("Sponsor")
       wsRace = wb.Worksheets("Race")
       wsStaff = wb.Worksheets("Staff")
+      wsCountry = wb.Worksheets("Country (Read Only)")
     End If
   End Sub
 

@@ -59,20 +59,25 @@ Public Class DatabaseListTests
     End Sub
 
     <Fact>
-    Public Sub Delete_AsksFirst_DeletesTheFile_AndHidesTheEditingScreenOfTheOpenDatabase()
+    Public Sub Delete_AsksFirst_DeletesTheFile_AndHidesTheEditingScreenOfTheOpenDatabase_WhichNoOtherEntryTakesOver()
         Using ed As New Editor("Tour.cdb")
-            ed.Click(ed.Form.bEdit, "Sample.cdb")
+            File.Copy(ed.PathOf("Sample.cdb"), ed.PathOf("Tour.cdb"), True)
+            Dim names = ed.Form.lbDBList.Items.Cast(Of String)().ToArray()
+            ed.Click(ed.Form.bEdit, names(0))
             ed.Answer = DialogResult.Cancel
-            ed.Click(ed.Form.bSuppr, "Sample.cdb")
-            Assert.True(File.Exists(ed.PathOf("Sample.cdb")))
-            Assert.Equal(CStr(ed.Field("MSG_ASKDELETE")) & " Sample.cdb ?", ed.Messages.Single())
+            ed.Click(ed.Form.bSuppr, names(0))
+            Assert.True(File.Exists(ed.PathOf(names(0))))
+            Assert.Equal(CStr(ed.Field("MSG_ASKDELETE")) & " " & names(0) & " ?", ed.Messages.Single())
 
             ed.Answer = DialogResult.OK
-            ed.Click(ed.Form.bSuppr, "Sample.cdb")
-            Assert.False(File.Exists(ed.PathOf("Sample.cdb")))
-            Assert.Equal({"Tour.cdb"}, Listed(ed))
+            ed.Click(ed.Form.bSuppr, names(0))
+            Assert.False(File.Exists(ed.PathOf(names(0))))
+            Assert.Equal({names(1)}, Listed(ed))
             Assert.False(ed.Form.TabControl.Visible)
             Assert.False(ed.Form.bSave.Enabled)
+            ed.Inputs.Enqueue("Renamed")
+            ed.Click(ed.Form.bRename, names(1))
+            Assert.Equal(CStr(ed.Field("szApplName")), ed.Form.Text)
         End Using
     End Sub
 
