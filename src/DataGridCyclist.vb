@@ -510,7 +510,7 @@ Public Sub SaveTable(ByVal path As String)
     End Try
 
     ' The header goes first because LoadTable always skips the first line.
-    PrintLine(tgtFile, "Cyclist ID;ID Team;ID Country;ID Photo;Lastname;Firstname;Size;Birth Day;Birth Month;Birth Year;Age Decline;Year Neo pro;ID Temp Favorite;ID Temp Detestee;ID Weather Favorit;ID Weather Deteste;Plain;Mountain;Downhilling;Cobble;Time Trial;Sprint;Acceleration;Endurance;Resistance;Recuperation;Hill;Baroudeur;Charac Exploded;Potentiel;National Champion;National ITT Champion;Is World Champion;Is World ITT Champion;Was World Champion;Was National Champion;Level;Level Points;Pro;Social;Media")
+    PrintLine(tgtFile, "Cyclist ID;Lastname;Firstname;ID Country;ID Team;ID Photo;Birth Day;Birth Month;Birth Year;Age Decline;Size;Plain;Mountain;Hill;Cobble;Time Trial;Sprint;Acceleration;Endurance;Resistance;Recuperation;Baroudeur;Downhilling;Potentiel;Level;Level Points;Charac Exploded;National Champion;National ITT Champion;Is World Champion;Is World ITT Champion;Was World Champion;Was National Champion;ID Temp Favorite;ID Temp Detestee;ID Weather Favorit;ID Weather Deteste")
     For Each row In dtCyclistData.Rows
         ' Flags are written as 1 or 0, the form LoadTable reads back. A flag counts as 1 only when
         ' its text is exactly "True", so an empty (DBNull) flag writes 0.

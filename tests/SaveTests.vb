@@ -15,6 +15,10 @@ Public Class SaveTests
             Assert.Equal("Dupont", ed.Form.dgCyclist(0, 1))
             Assert.Equal("Equipe Azur", ed.Form.dgCyclist(0, 4))
             Assert.False(Directory.Exists(ed.PathOf("CSV")))
+            ed.Click(ed.Form.bEditOpenOffice, "edited.cdb")
+            Dim lines = File.ReadAllLines(ed.PathOf(Path.Combine("CSV", "Cyclist.csv")))
+            Assert.Equal(lines(1).Split(";"c).Length, lines(0).Split(";"c).Length)
+            Assert.Equal("Lastname", lines(0).Split(";"c)(1))
         End Using
     End Sub
 
