@@ -78,7 +78,7 @@ Partial Public Class CyclingDatabaseEditor
 
     End Sub
 
-    Private Sub cbSpecialite_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSpecialite.TextChanged
+    Private Sub cbSpecialite_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbSpecialite.TextChanged
         ' A specialty is written only when the fame text matches szTradMythique; for any other
         ' fame the edit is ignored and the data is not marked unsaved.
         If (cbFame.Text = szTradMythique) Then

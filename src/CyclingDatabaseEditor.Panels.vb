@@ -302,10 +302,10 @@ Partial Public Class CyclingDatabaseEditor
     Private Sub CopyPasteForTeam(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgTeam.MouseDown
         CopyPaste(e)
     End Sub
-    Private Sub CopyPasteForRace(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgSponsor.MouseDown
+    Private Sub CopyPasteForSponsor(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgSponsor.MouseDown
         CopyPaste(e)
     End Sub
-    Private Sub CopyPasteForSponsor(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgRace.MouseDown
+    Private Sub CopyPasteForRace(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgRace.MouseDown
         CopyPaste(e)
     End Sub
     Private Sub CopyPasteForStaff(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles dgStaff.MouseDown
@@ -314,7 +314,7 @@ Partial Public Class CyclingDatabaseEditor
     Private Sub CopyPaste(ByVal e As System.Windows.Forms.MouseEventArgs)
         ' Only the right button opens the copy/paste popup. Any other button closes it.
         If e.Button = System.Windows.Forms.MouseButtons.Right Then
-            FormCopyPaste.GetMyParent(Me)
+            FormCopyPaste.SetMyParent(Me)
             FormCopyPaste.Show()
             FormCopyPaste.Focus()
             ' The popup is placed at the click point, offset by the form and tab control
@@ -487,7 +487,7 @@ Partial Public Class CyclingDatabaseEditor
         bNeedToSaveCyclistModif = True
     End Sub
 
-    Private Sub NumericPot_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericPot.TextChanged
+    Private Sub NumericPot_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericPot.TextChanged
         Dim iPos As Integer = 23
         ' The text is sent instead of Value, as in the other numeric handlers.
         CyclistDataGrid.ModifyDataWithPanel(iPos, NumericPot.Text)
@@ -495,14 +495,14 @@ Partial Public Class CyclingDatabaseEditor
 
     End Sub
 
-    Private Sub NumericLevel_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericLevel.TextChanged
+    Private Sub NumericLevel_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericLevel.TextChanged
         Dim iPos As Integer = 24
         CyclistDataGrid.ModifyDataWithPanel(iPos, NumericLevel.Text)
 
         bNeedToSaveCyclistModif = True
     End Sub
 
-    Private Sub NumericLevelPoints_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericLevelPoints.TextChanged
+    Private Sub NumericLevelPoints_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles NumericLevelPoints.TextChanged
         Dim iPos As Integer = 25
         CyclistDataGrid.ModifyDataWithPanel(iPos, NumericLevelPoints.Text)
 
@@ -589,12 +589,12 @@ Partial Public Class CyclingDatabaseEditor
         SponsorDataGrid.ModifyDataWithPanel(iPos, CbSponsorOtherCountry2.Text)
         bNeedToSaveSponsorModif = True
     End Sub
-    Private Sub TbSponsorBudget_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CbSponsorBudget.SelectedIndexChanged
+    Private Sub CbSponsorBudget_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CbSponsorBudget.SelectedIndexChanged
         Dim iPos As Integer = 5
         SponsorDataGrid.ModifyDataWithPanel(iPos, CbSponsorBudget.Text)
         bNeedToSaveSponsorModif = True
     End Sub
-    Private Sub TbBranche_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CbBranche.SelectedIndexChanged
+    Private Sub CbBranche_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CbBranche.SelectedIndexChanged
         Dim iPos As Integer = 6
         SponsorDataGrid.ModifyDataWithPanel(iPos, CbBranche.Text)
         bNeedToSaveSponsorModif = True

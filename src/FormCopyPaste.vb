@@ -27,7 +27,7 @@ Public Class FormCopyPaste
         Controls.Add(bPaste)
     End Sub
 
-    Public Sub GetMyParent(ByVal parent As CyclingDatabaseEditor)
+    Public Sub SetMyParent(ByVal parent As CyclingDatabaseEditor)
         myParent = parent
     End Sub
 
