@@ -251,19 +251,19 @@ Partial Public Class CyclingDatabaseEditor
     Private Sub DBList_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lbDBList.DragDrop
         'e is the variable which contains the information regarding Drop and data contains
         'the set of files dropped on listbox
-        Dim dataa() As String = e.Data.GetData(DataFormats.FileDrop)
+        Dim szaDroppedFiles() As String = e.Data.GetData(DataFormats.FileDrop)
 
         Dim i As Long
-        For i = 0 To dataa.GetUpperBound(0)
+        For i = 0 To szaDroppedFiles.GetUpperBound(0)
             ' VB's And evaluates both sides, so Dropabled also runs for files with other
             ' extensions. Its quiet check shows no message for them.
-            If Path.GetExtension(dataa(i)) = ".cdb" And Dropabled(dataa(i)) Then
+            If Path.GetExtension(szaDroppedFiles(i)) = ".cdb" And Dropabled(szaDroppedFiles(i)) Then
                 'Ajouter dans la DBList la db sélectionnée
                 ReDim Preserve szaListDB(UBound(szaListDB) + 1)
-                szaListDB(UBound(szaListDB)) = System.IO.Path.GetFileName(dataa(i))
+                szaListDB(UBound(szaListDB)) = System.IO.Path.GetFileName(szaDroppedFiles(i))
                 lbDBList.Items.Add(szaListDB(UBound(szaListDB)))
                 ReDim Preserve szaListDir(UBound(szaListDir) + 1)
-                szaListDir(UBound(szaListDir)) = System.IO.Path.GetDirectoryName(dataa(i))
+                szaListDir(UBound(szaListDir)) = System.IO.Path.GetDirectoryName(szaDroppedFiles(i))
             End If
         Next i
     End Sub

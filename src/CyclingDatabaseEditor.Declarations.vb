@@ -1,7 +1,7 @@
 Partial Public Class CyclingDatabaseEditor
     Inherits System.Windows.Forms.Form
 
-#Region " Dï¿½claration des variables"
+#Region " Déclaration des variables"
 
     ''' <summary>
     ''' Every field here is WithEvents, so assigning a different control to one moves its

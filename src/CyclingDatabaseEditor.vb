@@ -2,7 +2,7 @@ Partial Public Class CyclingDatabaseEditor
     Inherits System.Windows.Forms.Form
 
 
-#Region "Icomps, tonestcustom"
+#Region " Déclaration des contrôles"
 
 
     ''' <summary>

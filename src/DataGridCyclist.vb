@@ -37,7 +37,7 @@ Dim szListWeather As String
 ''' </summary>
 Dim szTradYes As String = "Yes"
 Dim szTradNo As String = "No"
-Dim tb33, tb34, tb35, tb36 As TextBox
+Dim tbTempFavo, tbTempDeteste, tbMeteoFavo, tbMeteoDeteste As TextBox
 Dim toolTip As New ToolTip
 
 Dim dgCyclist As DataGrid
@@ -280,32 +280,32 @@ Private Sub CreateDataGridStyle()
     ic_Temp_Favo.MappingName = "ID Temp Favo"
     gridStyle.GridColumnStyles.Add(ic_Temp_Favo)
     iTemp_Favo = 33
-    tb33 = DirectCast(ic_Temp_Favo.InnerControl, TextBox)
+    tbTempFavo = DirectCast(ic_Temp_Favo.InnerControl, TextBox)
     ' szListTemperatures and szListWeather are set by RenameTemperatures and RenameWeather, which
     ' also refresh these tooltips.
-    toolTip.SetToolTip(tb33, szListTemperatures)
+    toolTip.SetToolTip(tbTempFavo, szListTemperatures)
 
 
     Dim ic_Temp_Deteste As DataGridControlColumn = New DataGridControlColumn(GetType(TextBox), "Text", "", 60, 22, 22)
     ic_Temp_Deteste.MappingName = "ID Temp Deteste"
     gridStyle.GridColumnStyles.Add(ic_Temp_Deteste)
     iTemp_Deteste = 34
-    tb34 = DirectCast(ic_Temp_Deteste.InnerControl, TextBox)
-    toolTip.SetToolTip(tb34, szListTemperatures)
+    tbTempDeteste = DirectCast(ic_Temp_Deteste.InnerControl, TextBox)
+    toolTip.SetToolTip(tbTempDeteste, szListTemperatures)
 
     Dim ic_Meteo_Favo As DataGridControlColumn = New DataGridControlColumn(GetType(TextBox), "Text", "", 60, 22, 22)
     ic_Meteo_Favo.MappingName = "ID Weather Favo"
     gridStyle.GridColumnStyles.Add(ic_Meteo_Favo)
     iMeteo_Favo = 35
-    tb35 = DirectCast(ic_Meteo_Favo.InnerControl, TextBox)
-    toolTip.SetToolTip(tb35, szListWeather)
+    tbMeteoFavo = DirectCast(ic_Meteo_Favo.InnerControl, TextBox)
+    toolTip.SetToolTip(tbMeteoFavo, szListWeather)
 
     Dim ic_Meteo_Deteste As DataGridControlColumn = New DataGridControlColumn(GetType(TextBox), "Text", "", 60, 22, 22)
     ic_Meteo_Deteste.MappingName = "ID Weather Deteste"
     gridStyle.GridColumnStyles.Add(ic_Meteo_Deteste)
     iMeteo_Deteste = 36
-    tb36 = DirectCast(ic_Meteo_Deteste.InnerControl, TextBox)
-    toolTip.SetToolTip(tb36, szListWeather)
+    tbMeteoDeteste = DirectCast(ic_Meteo_Deteste.InnerControl, TextBox)
+    toolTip.SetToolTip(tbMeteoDeteste, szListWeather)
 
     ' The style is added after all its columns, once the old style has been removed above.
     dgCyclist.TableStyles.Add(gridStyle)
@@ -315,7 +315,7 @@ End Sub
 
 Public Sub LoadTable()
     Dim Fentree As Integer, szLigne, tabEntree() As String
-    Dim trouve As Boolean
+    Dim bFirstLine As Boolean
     Dim xcl As DataColumn
     Dim row As DataRow
 
@@ -379,7 +379,7 @@ Public Sub LoadTable()
     myDataSet = New DataSet()
     myDataSet.Tables.Add(dtCyclistData)
 
-    trouve = True
+    bFirstLine = True
     iNumRowData = 0
     Fentree = FreeFile()
 
@@ -389,10 +389,9 @@ Public Sub LoadTable()
         FileOpen(Fentree, System.Environment.CurrentDirectory & "\CSV\Cyclist.csv", OpenMode.Input, OpenAccess.Read, OpenShare.Default, -1)
         Do While Not EOF(Fentree)
             szLigne = LineInput(Fentree)
-            ' The first line of the file is a header and is skipped. trouve is True only for that
-            ' line.
-            If trouve Then
-                trouve = False
+            ' The first line of the file is a header and is skipped.
+            If bFirstLine Then
+                bFirstLine = False
             Else
 
                 ' Fields are read by position, 0 to 36. A line with fewer than 37 fields throws,
@@ -499,7 +498,6 @@ Public Sub SaveTable(ByVal path As String)
     Dim tgtFile As Int32, szLigne As String
     Dim row As DataRow, Nat_Champ, Nat_ITT_Champ, World_Champ, World_ITT_Champ, Was_World_Champ, Was_Nat_Champ, Exploded As Integer
 
-    Dim trouve As Boolean = True
     tgtFile = FreeFile()
 
     Try
@@ -1304,8 +1302,8 @@ End Sub
 ''' </summary>
 Public Sub RenameTemperatures(ByVal szString As String)
     szListTemperatures = szString
-    toolTip.SetToolTip(tb33, szListTemperatures)
-    toolTip.SetToolTip(tb34, szListTemperatures)
+    toolTip.SetToolTip(tbTempFavo, szListTemperatures)
+    toolTip.SetToolTip(tbTempDeteste, szListTemperatures)
 End Sub
 ''' <summary>
 ''' Updates the tooltip of both weather text boxes. The text boxes exist only after
@@ -1313,8 +1311,8 @@ End Sub
 ''' </summary>
 Public Sub RenameWeather(ByVal szString As String)
     szListWeather = szString
-    toolTip.SetToolTip(tb35, szListWeather)
-    toolTip.SetToolTip(tb36, szListWeather)
+    toolTip.SetToolTip(tbMeteoFavo, szListWeather)
+    toolTip.SetToolTip(tbMeteoDeteste, szListWeather)
 End Sub
 
 'Fonctions Privés

@@ -648,8 +648,8 @@ Public Class DataGridStaff
         Dim index As Integer
         Dim id As Integer
 
-        ' Column 0 is ID Staff. The speciality is found by that id.
-        id = dgStaff.Item(dgStaff.CurrentRowIndex, 0)
+        ' The speciality is found by the id of the current row.
+        id = dgStaff.Item(dgStaff.CurrentRowIndex, iIdentifiant)
         index = FindIndexInSpecialityKey(id)
         szaSpecialityValue(index) = val
     End Sub
@@ -678,17 +678,17 @@ Public Class DataGridStaff
             ' Only the odd positions are read. Role names come from 1, 3 and 5, and fame names
             ' from 1, 3, 5 and 7. So the role list needs at least 6 items and the fame list at
             ' least 8.
-            Dim szular As String() = szListMetier.Split(";")
-            Dim szulae As String() = szListRenomee.Split(";")
+            Dim szaListMetier As String() = szListMetier.Split(";")
+            Dim szaListRenomee As String() = szListRenomee.Split(";")
 
             dgStaff.GridLineColor = Color.Black
-            Dim col As Integer
+            Dim beginLigne As Integer
             Dim ordrepassage As Boolean = True
             i = 0
             ' The current row is saved here and restored after the rewrite. The rewrite runs only
             ' when the grid has a current row.
-            col = dgStaff.CurrentRowIndex
-            If col > -1 Then
+            beginLigne = dgStaff.CurrentRowIndex
+            If beginLigne > -1 Then
                 ' Rows are read until indexing past the last row throws, and that exception ends
                 ' the loop.
                 While ordrepassage = True
@@ -697,26 +697,26 @@ Public Class DataGridStaff
                         ' before the name arrays change below. A role that is neither of the first
                         ' two names becomes the third name.
                         If dgStaff.Item(i, iMetier) = szaListRoleName(0) Then
-                            dgStaff.Item(i, iMetier) = szular(1)
+                            dgStaff.Item(i, iMetier) = szaListMetier(1)
 
                         ElseIf dgStaff.Item(i, iMetier) = szaListRoleName(1) Then
-                            dgStaff.Item(i, iMetier) = szular(3)
+                            dgStaff.Item(i, iMetier) = szaListMetier(3)
 
                         Else
-                            dgStaff.Item(i, iMetier) = szular(5)
+                            dgStaff.Item(i, iMetier) = szaListMetier(5)
 
                         End If
                         If dgStaff.Item(i, iRenomee) = szaListFameName(0) Then
-                            dgStaff.Item(i, iRenomee) = szulae(1)
+                            dgStaff.Item(i, iRenomee) = szaListRenomee(1)
 
                         ElseIf dgStaff.Item(i, iRenomee) = szaListFameName(1) Then
-                            dgStaff.Item(i, iRenomee) = szulae(3)
+                            dgStaff.Item(i, iRenomee) = szaListRenomee(3)
 
                         ElseIf dgStaff.Item(i, iRenomee) = szaListFameName(2) Then
-                            dgStaff.Item(i, iRenomee) = szulae(5)
+                            dgStaff.Item(i, iRenomee) = szaListRenomee(5)
 
                         Else
-                            dgStaff.Item(i, iRenomee) = szulae(7)
+                            dgStaff.Item(i, iRenomee) = szaListRenomee(7)
 
                         End If
                         i = i + 1
@@ -724,30 +724,30 @@ Public Class DataGridStaff
                         ordrepassage = False
                     End Try
                 End While
-                dgStaff.CurrentRowIndex = col
+                dgStaff.CurrentRowIndex = beginLigne
             End If
             ' The new names replace the old ones in the order of szListMetier, and so do their keys,
             ' which keeps the name-to-key mapping used by LoadTable and SaveTable.
-            szaListRoleName(0) = szular(1)
+            szaListRoleName(0) = szaListMetier(1)
 
-            szaListRoleName(1) = szular(3)
+            szaListRoleName(1) = szaListMetier(3)
 
-            szaListRoleName(2) = szular(5)
+            szaListRoleName(2) = szaListMetier(5)
             For i = 0 To 2
-                szaListRoleKey(i) = szular(2 * i)
+                szaListRoleKey(i) = szaListMetier(2 * i)
             Next
 
 
             cbMetier.Items.Clear()
             cbMetier.Items.AddRange(szaListRoleName)
 
-            szaListFameName(0) = szulae(1)
+            szaListFameName(0) = szaListRenomee(1)
 
-            szaListFameName(1) = szulae(3)
+            szaListFameName(1) = szaListRenomee(3)
 
-            szaListFameName(2) = szulae(5)
+            szaListFameName(2) = szaListRenomee(5)
 
-            szaListFameName(3) = szulae(7)
+            szaListFameName(3) = szaListRenomee(7)
 
 
             cbRenomee.Items.Clear()
