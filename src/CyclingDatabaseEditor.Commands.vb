@@ -90,7 +90,7 @@ Partial Public Class CyclingDatabaseEditor
 
     Private Sub Edit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bEdit.Click
         If (lbDBList.SelectedIndex <> -1) Then
-            If CType(VerifDatabase(CStr(lbDBList.SelectedItem), True, False), Boolean) Then
+            If VerifDatabase(CStr(lbDBList.SelectedItem), True, False) Then
                 'CSV Directory Creation
                 Try
                     ' MkDir fails when the directory already exists. That failure is ignored so an
@@ -295,7 +295,7 @@ Partial Public Class CyclingDatabaseEditor
             Catch ex As Exception
             End Try
 
-            If CType(VerifDatabase(Path.GetFileName(SaveFileDialog.FileName), False, False), Boolean) Then
+            If VerifDatabase(Path.GetFileName(SaveFileDialog.FileName), False, False) Then
 
                 Cursor.Current = Cursors.WaitCursor
 
@@ -377,7 +377,7 @@ Partial Public Class CyclingDatabaseEditor
 
     Private Sub EditExcel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bEditExcel.Click
         If (lbDBList.SelectedIndex <> -1) Then
-            If CType(VerifDatabase(CStr(lbDBList.SelectedItem), True, False), Boolean) Then
+            If VerifDatabase(CStr(lbDBList.SelectedItem), True, False) Then
                 'CSV Directory Creation
                 Try
                     MkDir(".\CSV\")
@@ -395,7 +395,7 @@ Partial Public Class CyclingDatabaseEditor
 
     Private Sub EditExcel(ByVal dbname As String)
         If lbDBList.SelectedIndex <> -1 Then
-            SaveFileDialog.FileName = CStr(lbDBList.SelectedItem & ".xls")
+            SaveFileDialog.FileName = lbDBList.SelectedItem & ".xls"
         Else
             SaveFileDialog.FileName = ""
         End If
@@ -449,7 +449,7 @@ Partial Public Class CyclingDatabaseEditor
             SaveFileDialog.Filter = szFilter + "|*.cdb"
 
             If SaveFileDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                If CType(VerifDatabase(System.IO.Path.GetFileName(SaveFileDialog.FileName), False, False), Boolean) Then
+                If VerifDatabase(System.IO.Path.GetFileName(SaveFileDialog.FileName), False, False) Then
                     Cursor.Current = Cursors.WaitCursor
 
                     ' The workbook is saved and released before the exporter runs. The exporter is
@@ -479,7 +479,7 @@ Partial Public Class CyclingDatabaseEditor
 
     Private Sub EditOpenOffice_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bEditOpenOffice.Click
         If (lbDBList.SelectedIndex <> -1) Then
-            If CType(VerifDatabase(CStr(lbDBList.SelectedItem), True, False), Boolean) Then
+            If VerifDatabase(CStr(lbDBList.SelectedItem), True, False) Then
                 'CSV Directory Creation
                 Try
                     MkDir(".\CSV\")
@@ -530,7 +530,7 @@ Partial Public Class CyclingDatabaseEditor
             ' The dialog can change the current directory; the exporter and ".\CSV\" need the
             ' starting folder, where the CSV files are.
             Environment.CurrentDirectory = CurrentDir
-            If CType(VerifDatabase(System.IO.Path.GetFileName(SaveFileDialog.FileName), False, False), Boolean) Then
+            If VerifDatabase(System.IO.Path.GetFileName(SaveFileDialog.FileName), False, False) Then
                 Cursor.Current = Cursors.WaitCursor
 
                 If bStandAlone Then
@@ -555,7 +555,7 @@ Partial Public Class CyclingDatabaseEditor
 
     Private Sub Rename_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bRename.Click
         If (lbDBList.SelectedIndex <> -1) Then
-            If CType(VerifDatabase(CStr(lbDBList.SelectedItem), False, False), Boolean) Then
+            If VerifDatabase(CStr(lbDBList.SelectedItem), False, False) Then
                 Dim sztmp1 As String
                 Dim sztmp2 As String
                 sztmp1 = InputBox(MSG_ASKRENAME, "", CStr(lbDBList.SelectedItem))
@@ -566,7 +566,7 @@ Partial Public Class CyclingDatabaseEditor
 
                 ' If the name is not accepted as a database name, ".cdb" is appended. For example,
                 ' "tour2" becomes "tour2.cdb".
-                If CType(VerifDatabase(sztmp1, False, True), Boolean) Then
+                If VerifDatabase(sztmp1, False, True) Then
                 Else
                     'Correct the name
                     sztmp1 = sztmp1 + ".cdb"

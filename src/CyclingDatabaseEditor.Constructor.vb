@@ -52,28 +52,22 @@ Partial Public Class CyclingDatabaseEditor
 
     Private Sub CbRoleStaff_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbRole.SelectedIndexChanged
 
-        Dim i As Integer
-        i = 4
-        StaffDataGrid.ModifyDataWithPanel(i, cbRole.Text)
+        StaffDataGrid.ModifyDataWithPanel(4, cbRole.Text)
         bNeedToSaveStaffModif = True
 
     End Sub
 
     Private Sub CbFameStaff_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbFame.SelectedIndexChanged
 
-        Dim i As Integer
-        i = 5
-        StaffDataGrid.ModifyDataWithPanel(i, cbFame.Text)
+        StaffDataGrid.ModifyDataWithPanel(5, cbFame.Text)
         bNeedToSaveStaffModif = True
 
     End Sub
 
     Private Sub NumericCapability_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NumericCapability.TextChanged
 
-        Dim i As Integer
-        i = 6
         ' TextChanged fires on each text edit, so typing a number can write the row several times.
-        StaffDataGrid.ModifyDataWithPanel(i, NumericCapability.Text)
+        StaffDataGrid.ModifyDataWithPanel(6, NumericCapability.Text)
         bNeedToSaveStaffModif = True
 
     End Sub
@@ -87,7 +81,7 @@ Partial Public Class CyclingDatabaseEditor
                 ' free to mean an empty entry.
                 StaffDataGrid.ModifySpecialiteWithPanel(CStr(cbSpecialite.SelectedIndex + 1))
             Else
-                StaffDataGrid.ModifySpecialiteWithPanel(CStr(0))
+                StaffDataGrid.ModifySpecialiteWithPanel("0")
             End If
             bNeedToSaveStaffModif = True
         End If

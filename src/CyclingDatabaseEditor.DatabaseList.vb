@@ -311,7 +311,7 @@ Partial Public Class CyclingDatabaseEditor
     ''' compared case-sensitively. edit picks which message is shown and quiet suppresses all
     ''' messages. A name shorter than four characters fails the extension test.
     ''' </summary>
-    Private Function VerifDatabase(ByVal dbName As String, ByVal edit As Boolean, ByVal quiet As Boolean)
+    Private Function VerifDatabase(ByVal dbName As String, ByVal edit As Boolean, ByVal quiet As Boolean) As Boolean
         If Not Strings.Right(dbName, 4) = ".cdb" Then
             If Not quiet Then
                 MsgBox(MSG_NOCDB)

@@ -182,11 +182,9 @@ Partial Public Class CyclingDatabaseEditor
 
     Private Sub LoadListIndustry()
 
-        Dim BFirstLine As Boolean = True
         Dim sZaValue() As String
         Dim index, index2 As Integer
         Dim index3 As Integer
-        Dim sZValue As String, sZRead As String
         Dim sTmp As String
 
         index = 0
@@ -236,11 +234,9 @@ Partial Public Class CyclingDatabaseEditor
 
     Private Sub LoadListBudget()
 
-        Dim BFirstLine As Boolean = True
         Dim sZaValue() As String
         Dim index, index2 As Integer
         Dim index3 As Integer
-        Dim sZValue As String, sZRead As String
         Dim sTmp As String
 
         index = 0

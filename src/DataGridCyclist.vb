@@ -396,7 +396,7 @@ Public Sub LoadTable()
 
                 ' Fields are read by position, 0 to 36. A line with fewer than 37 fields throws,
                 ' and the catch ends the whole load, keeping the rows already added.
-                tabEntree = szLigne.Split(CChar(";"))
+                tabEntree = szLigne.Split(";"c)
                 row = dtCyclistData.NewRow()
 
 
@@ -495,7 +495,7 @@ End Sub
 ''' start.
 ''' </summary>
 Public Sub SaveTable(ByVal path As String)
-    Dim tgtFile As Int32, szLigne As String
+    Dim tgtFile As Int32
     Dim row As DataRow, Nat_Champ, Nat_ITT_Champ, World_Champ, World_ITT_Champ, Was_World_Champ, Was_Nat_Champ, Exploded As Integer
 
     tgtFile = FreeFile()
@@ -1030,7 +1030,7 @@ End Function
 ''' True only for the exact text "True".
 ''' </summary>
 Public Function SetRowData(ByVal row As String, ByVal szString As String)
-    Dim szTabString() As String = szString.Split(CChar(";"))
+    Dim szTabString() As String = szString.Split(";"c)
     If szTabString.Length = iNbChamp Then
         dgCyclist.Item(CInt(row), iLastName) = szTabString(1)
         dgCyclist.Item(CInt(row), iFirstName) = szTabString(2)
@@ -1149,7 +1149,7 @@ End Function
 ''' widths set before it stay changed.
 ''' </summary>
 Public Sub SetColumnWidth(ByVal szString As String)
-    Dim szTabString() As String = szString.Split(CChar(";"))
+    Dim szTabString() As String = szString.Split(";"c)
     If szTabString.Length = iNbChamp Then
         gridStyle.GridColumnStyles("ID Cyclist").Width = (Integer.Parse(szTabString(0)))
         gridStyle.GridColumnStyles("ID LastName").Width = (Integer.Parse(szTabString(1)))
@@ -1206,7 +1206,7 @@ Public Sub ModifyDataWithPanel(ByVal column As Integer, ByVal val As String)
 End Sub
 
 Public Sub RenameColumn(ByVal szString As String)
-    Dim szTabString() As String = szString.Split(CChar(";"))
+    Dim szTabString() As String = szString.Split(";"c)
     ' Expects 39 fields: the 37 headers in column order, then the new yes term and the new no
     ' term.
     If szTabString.Length = iNbChamp + 2 Then

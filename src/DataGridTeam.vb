@@ -416,7 +416,6 @@ Public Class DataGridTeam
 
         Dim i As Integer
         Dim iIndex1 As Integer
-        Dim rowModif1 As DataRow
 
         ' Only the iNumRowBinded rows that FiltreTable copied are merged back, by position in
         ' dtTeamToBind. The ID column is matched on and never written.
