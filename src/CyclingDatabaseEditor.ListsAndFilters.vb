@@ -27,7 +27,7 @@ Partial Public Class CyclingDatabaseEditor
             FileOpen(fileNum, System.Environment.CurrentDirectory & "\CSV\Country.csv", OpenMode.Input, OpenAccess.Read)
 
             ' The "-" entry with key "0" is added before any file line is read. The lists
-            ' therefore hold at least this entry even when the file cannot be read. It is sorted
+            ' therefore hold at least this entry even when no line can be read. It is sorted
             ' with the rest like any other name.
             ReDim szaListCountryName(-1)
             ReDim szaListCountryKey(-1)

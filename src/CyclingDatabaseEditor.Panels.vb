@@ -617,8 +617,8 @@ Partial Public Class CyclingDatabaseEditor
             ' Both arrays start empty with UBound -1, so UBound + 1 = 0 grows each one to a single
             ' slot. Every later ReDim Preserve adds one slot at the end.
             ReDim Preserve szaListTeamName(UBound(szaListTeamName) + 1)
-            ' The "-" entry and its key are added before the file is opened. The lists therefore
-            ' always hold at least this entry, even when the file is missing or unreadable.
+            ' The "-" entry and its key are added once the file is open. The lists therefore
+            ' always hold at least this entry, even when no line can be read.
             szaListTeamName(UBound(szaListTeamName)) = "-"
             ReDim Preserve szaListTeamKey(UBound(szaListTeamKey) + 1)
             szaListTeamKey(UBound(szaListTeamKey)) = "61"
